@@ -1,0 +1,332 @@
+Imports System.Data.OleDb
+Imports System.Threading
+
+Public Class FrmRestoreProgress
+    ''' <summary>
+    ''' When True, backup pets replace live pets with the same fname instead of being skipped.
+    ''' </summary>
+    Public OverWriteRec As Boolean
+
+    ''' <summary>
+    ''' Doubles single quotes so a value can sit inside a '...' SQL literal. For example, O'Brien
+    ''' becomes O''Brien. Nothing and DBNull become an empty string.
+    ''' </summary>
+    Private Shared Function SqlText(ByVal value As Object) As String
+        Return Convert.ToString(value).Replace("'", "''")
+    End Function
+
+    Private Delegate Sub RunRestoreInvoker()
+    Private Sub RunRestore()
+        If Me.InvokeRequired Then
+            ' The restore touches lblStat and DialogResult, so it is re-posted to the UI thread.
+            ' BeginInvoke returns at once and does not wait for the restore to finish.
+            Me.BeginInvoke(New RunRestoreInvoker(AddressOf RunRestore))
+        Else
+            Dim sCon = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Persist Security Info=False;Data Source=" & Application.StartupPath & "\sRecord.mdb;Jet OLEDB:Database Password='DB_PASSWORD_PLACEHOLDER'")
+            Dim dCon = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Persist Security Info=False;Data Source=" & Application.StartupPath & "\petRecord.mdb;Jet OLEDB:Database Password='DB_PASSWORD_PLACEHOLDER'")
+            Dim sData = New DataTable
+            lblStat.Text = "Updating Pet Breed Database..."
+            Thread.Sleep(600)
+            Dim sQuery As New List(Of String)
+            Dim sBreed As New List(Of String)
+            ' sBreed is reused for each table as the list of key values already in the live data.
+            ' A backup row is skipped when its single key column matches any of them.
+            For Each row As DataRow In Common.GetAllDataFromTable("PetBreed", dCon).Rows
+                sBreed.Add(row("PetBreed"))
+            Next
+            For Each row As DataRow In Common.GetAllDataFromTable("PetBreed", sCon).Rows
+                If Not sBreed.Contains(row("PetBreed")) Then
+                    sQuery.Add("Insert Into PetBreed Values('" & SqlText(row("PetType")) & "','" & SqlText(row("PetBreed")) & "')")
+                End If
+            Next
+            If sQuery.Count > 0 Then
+                Common.ExcuteManyQuery(sQuery, Nothing, Nothing)
+            End If
+
+            lblStat.Text = "Searching for Pets Record..."
+            Thread.Sleep(600)
+            sQuery.Clear()
+            sData.Clear()
+            sData = Common.GetAllDataFromTable("Pets", sCon)
+
+            ' Deleting comes before the live pet names are read, so overwritten pets no longer
+            ' count as existing and are inserted again from the backup.
+            If OverWriteRec = True Then
+                For Each row As DataRow In sData.Rows
+                    ' A blank or null name is skipped, so the delete never runs with fname=''.
+                    If Not String.IsNullOrEmpty(row("fname").ToString.Trim) Then
+                        sQuery.Add("Delete * from pets where fname='" & SqlText(row("fname")) & "'")
+                    End If
+                Next
+            End If
+
+            ' When OverWriteRec is False, nothing was queued and no delete runs.
+            If sQuery.Count > 0 Then
+                Common.ExcuteManyQuery(sQuery, Nothing, Nothing)
+            End If
+
+            sQuery.Clear()
+            sBreed.Clear()
+            For Each row As DataRow In Common.GetAllDataFromTable("Pets", dCon).Rows
+                sBreed.Add(row("fname"))
+            Next
+
+            For Each row As DataRow In sData.Rows
+                If Not sBreed.Contains(row("fname")) Then
+                    ' Dates are parsed, then joined into the SQL as text in the current culture's
+                    ' format. Pedigree is written as an integer.
+                    sQuery.Add("Insert Into pets(fname,dateofbirth,pettype,petbreed,purchasedfrom,purchasedate,pedigree,defaultcaption) Values('" & _
+                               SqlText(row("fname")) & "','" & DateTime.Parse(row("dateofbirth")) & "','" & SqlText(row("pettype")) & "','" & SqlText(row("petbreed")) & "','" & _
+                               SqlText(row("purchasedfrom")) & "','" & DateTime.Parse(row("purchasedate")) & "','" & CInt(row("pedigree")) & "','" & SqlText(row("defaultcaption")) & "')")
+                End If
+            Next
+            ' Recout stays 0 when no pets are new. Only the pet inserts set it, and the final
+            ' message reports it.
+            Dim Recout As Long
+            If sQuery.Count > 0 Then
+                Recout = Common.ExcuteManyQuery(sQuery, Nothing, Nothing)
+            End If
+
+            lblStat.Text = "Updating Pet Album Database..."
+            Thread.Sleep(600)
+            sQuery.Clear()
+            sBreed.Clear()
+            For Each row As DataRow In Common.GetAllDataFromTable("album", dCon).Rows
+                sBreed.Add(row("scaption"))
+            Next
+
+            ' Each queued insert gets one @spicture parameter, added in the same order as sQuery.
+            ' The nth parameter belongs to the nth insert, so the two lists must stay in step.
+            Dim albumCmd As New OleDbCommand
+            For Each row As DataRow In Common.GetAllDataFromTable("album", sCon).Rows
+                If Not sBreed.Contains(row("scaption")) Then
+                    sQuery.Add("Insert Into album(fname,sCaption,sDescription,spicture,sDate) Values('" & SqlText(row("fname")) & "','" & SqlText(row("sCaption")) & "','" & SqlText(row("sDescription")) & "', " & "@spicture,'" & DateTime.Parse(row("sDate")) & "')")
+                    albumCmd.Parameters.AddWithValue("@spicture", row("spicture"))
+                End If
+            Next
+            ' Every table is guarded by a count check, so no batch runs when there is nothing to
+            ' insert.
+            If sQuery.Count > 0 Then
+                Common.ExcuteManyQuery(sQuery, Nothing, albumCmd)
+            End If
+
+            lblStat.Text = "Updating Pet Award Database..."
+            Thread.Sleep(600)
+            sQuery.Clear()
+
+            ' Awards are not checked against the live data, so every backup award is inserted on
+            ' each run.
+            Dim awardCmd As New OleDbCommand
+            For Each row As DataRow In Common.GetAllDataFromTable("awards", sCon).Rows
+                sQuery.Add("Insert Into awards(fname,award,spicture,prize,sdate) Values('" & SqlText(row("fname")) & "','" & SqlText(row("award")) & "'," & "@spicture,'" & SqlText(row("prize")) & "','" & DateTime.Parse(row("sdate")) & "')")
+                awardCmd.Parameters.AddWithValue("@spicture", row("spicture"))
+            Next
+            If sQuery.Count > 0 Then
+                Common.ExcuteManyQuery(sQuery, Nothing, awardCmd)
+            End If
+
+            lblStat.Text = "Updating Pet Expenditures Database..."
+            Thread.Sleep(600)
+            sQuery.Clear()
+            sBreed.Clear()
+            For Each row As DataRow In Common.GetAllDataFromTable("expenditures", dCon).Rows
+                ' Dated tables match on sdate alone, ignoring fname. A backup entry is skipped
+                ' whenever any live entry has the same date, even for another pet.
+                sBreed.Add(row("sdate"))
+            Next
+
+            For Each row As DataRow In Common.GetAllDataFromTable("expenditures", sCon).Rows
+                If Not sBreed.Contains(row("sdate")) Then
+                    ' Cost goes through Double.Parse, so it is also written in the current
+                    ' culture's number format.
+                    sQuery.Add("Insert Into expenditures(fname,expendituretype,cost,notes,sdate) Values('" & SqlText(row("fname")) & "','" & SqlText(row("expendituretype")) & "','" & Double.Parse(row("cost")) & "','" & SqlText(row("notes")) & "','" & DateTime.Parse(row("sdate")) & "')")
+                End If
+            Next
+            If sQuery.Count > 0 Then
+                Common.ExcuteManyQuery(sQuery, Nothing, Nothing)
+            End If
+
+            lblStat.Text = "Updating Health Issues Database..."
+            Thread.Sleep(600)
+            sQuery.Clear()
+            sBreed.Clear()
+            For Each row As DataRow In Common.GetAllDataFromTable("healthissues", dCon).Rows
+                sBreed.Add(row("sdate"))
+            Next
+
+            For Each row As DataRow In Common.GetAllDataFromTable("healthissues", sCon).Rows
+                If Not sBreed.Contains(row("sdate")) Then
+                    sQuery.Add("Insert Into healthissues(fname,problem,saction,sresult,sdate) Values('" & _
+                               SqlText(row("fname")) & "','" & SqlText(row("problem")) & "','" & SqlText(row("saction")) & "','" & SqlText(row("sresult")) & "','" & DateTime.Parse(row("sdate")) & "')")
+                End If
+            Next
+            If sQuery.Count > 0 Then
+                Common.ExcuteManyQuery(sQuery, Nothing, Nothing)
+            End If
+
+            lblStat.Text = "Updating Pet Medical Record Database..."
+            Thread.Sleep(600)
+            sQuery.Clear()
+            sBreed.Clear()
+            For Each row As DataRow In Common.GetAllDataFromTable("medicals", dCon).Rows
+                sBreed.Add(row("fname"))
+            Next
+
+            For Each row As DataRow In Common.GetAllDataFromTable("medicals", sCon).Rows
+                If Not sBreed.Contains(row("fname")) Then
+                    ' Medical records are keyed by fname, so a pet that already has one in the
+                    ' live data keeps it.
+                    sQuery.Add("Insert Into medicals(fname,idealweight,currentweight,vetname) Values('" & _
+                               SqlText(row("fname")) & "','" & SqlText(row("idealweight")) & "','" & SqlText(row("currentweight")) & "','" & SqlText(row("vetname")) & "')")
+                End If
+            Next
+            If sQuery.Count > 0 Then
+                Common.ExcuteManyQuery(sQuery, Nothing, Nothing)
+            End If
+
+            lblStat.Text = "Updating Pet Notes Database..."
+            Thread.Sleep(600)
+            sQuery.Clear()
+            sBreed.Clear()
+            For Each row As DataRow In Common.GetAllDataFromTable("notes", dCon).Rows
+                sBreed.Add(row("sdate"))
+            Next
+
+            For Each row As DataRow In Common.GetAllDataFromTable("notes", sCon).Rows
+                If Not sBreed.Contains(row("sdate")) Then
+                    sQuery.Add("Insert Into notes(fname,sdate,snotes) Values('" & SqlText(row("fname")) & "','" & DateTime.Parse(row("sdate")) & "','" & SqlText(row("snotes")) & "')")
+
+                End If
+            Next
+            If sQuery.Count > 0 Then
+                Common.ExcuteManyQuery(sQuery, Nothing, Nothing)
+            End If
+
+            lblStat.Text = "Updating Pet Scans Database..."
+            Thread.Sleep(600)
+            sQuery.Clear()
+
+            ' Scans are not checked against the live data either, so every backup scan is inserted
+            ' on each run.
+            Dim scanCmd As New OleDbCommand
+            For Each row As DataRow In Common.GetAllDataFromTable("scans", sCon).Rows
+                sQuery.Add("Insert Into scans(fname,scaption,sDescription,spicture,extension,sdate) Values('" & SqlText(row("fname")) & "','" & _
+                           SqlText(row("scaption")) & "','" & SqlText(row("sDescription")) & "'," & "@spicture,'" & SqlText(row("extension")) & "','" & DateTime.Parse(row("sdate")) & "')")
+                scanCmd.Parameters.AddWithValue("@spicture", row("spicture"))
+            Next
+            If sQuery.Count > 0 Then
+                Common.ExcuteManyQuery(sQuery, Nothing, scanCmd)
+            End If
+
+            lblStat.Text = "Updating Vaccinations Database..."
+            Thread.Sleep(600)
+            sQuery.Clear()
+            sBreed.Clear()
+            For Each row As DataRow In Common.GetAllDataFromTable("vaccinations", dCon).Rows
+                sBreed.Add(row("sdate"))
+            Next
+
+            For Each row As DataRow In Common.GetAllDataFromTable("vaccinations", sCon).Rows
+                If Not sBreed.Contains(row("sdate")) Then
+                    sQuery.Add("Insert Into vaccinations(fname,vaccinationfor,productused,sdate) Values('" & SqlText(row("fname")) & "','" & SqlText(row("vaccinationfor")) & "','" & SqlText(row("productused")) & "','" & DateTime.Parse(row("sdate")) & "')")
+                End If
+            Next
+            If sQuery.Count > 0 Then
+                Common.ExcuteManyQuery(sQuery, Nothing, Nothing)
+            End If
+
+            lblStat.Text = "Updating Pet Visits Database..."
+            Thread.Sleep(600)
+            sQuery.Clear()
+            sBreed.Clear()
+            For Each row As DataRow In Common.GetAllDataFromTable("vetvisits", dCon).Rows
+                sBreed.Add(row("sdate"))
+            Next
+
+            For Each row As DataRow In Common.GetAllDataFromTable("vetvisits", sCon).Rows
+                If Not sBreed.Contains(row("sdate")) Then
+                    sQuery.Add("Insert Into vetvisits(fname,reason,treatment,medication,sdate) Values('" & SqlText(row("fname")) & "','" & SqlText(row("reason")) & "','" & _
+                               SqlText(row("treatment")) & "','" & SqlText(row("medication")) & "','" & DateTime.Parse(row("sdate")) & "')")
+                End If
+            Next
+            If sQuery.Count > 0 Then
+                Common.ExcuteManyQuery(sQuery, Nothing, Nothing)
+            End If
+
+            lblStat.Text = "Updating Pet Worming Database..."
+            Thread.Sleep(600)
+            sQuery.Clear()
+            sBreed.Clear()
+            For Each row As DataRow In Common.GetAllDataFromTable("worming", dCon).Rows
+                sBreed.Add(row("sdate"))
+            Next
+
+            For Each row As DataRow In Common.GetAllDataFromTable("worming", sCon).Rows
+                If Not sBreed.Contains(row("sdate")) Then
+                    sQuery.Add("Insert Into worming(fname,treatmentfor,productused,sdate) Values('" & SqlText(row("fname")) & "','" & SqlText(row("treatmentfor")) & "','" & _
+                               SqlText(row("productused")) & "','" & DateTime.Parse(row("sdate")) & "')")
+                End If
+            Next
+            If sQuery.Count > 0 Then
+                Common.ExcuteManyQuery(sQuery, Nothing, Nothing)
+            End If
+
+            lblStat.Text = "Updating Vets Database..."
+            Thread.Sleep(600)
+            sQuery.Clear()
+            sBreed.Clear()
+            For Each row As DataRow In Common.GetAllDataFromTable("vets", dCon).Rows
+                ' Vets are matched by name only, so a live vet keeps its own phone number.
+                sBreed.Add(row("vetname"))
+            Next
+
+            For Each row As DataRow In Common.GetAllDataFromTable("vets", sCon).Rows
+                If Not sBreed.Contains(row("vetname")) Then
+                    sQuery.Add("Insert Into vets(vetname,vetphonenumber) Values('" & _
+                               SqlText(row("vetname")) & "','" & SqlText(row("vetphonenumber")) & "')")
+                End If
+            Next
+            If sQuery.Count > 0 Then
+                Common.ExcuteManyQuery(sQuery, Nothing, Nothing)
+            End If
+
+            dCon = Nothing
+            sCon = Nothing
+            lblStat.Text = "Pet Database has been Updated!!!"
+            Dim msg As New FrmMessage
+            msg.ShowForm("Database Successfully Restored!", Recout & " pets added to database", Common.MessageType.Information, 3)
+            Me.DialogResult = DialogResult.OK
+        End If
+
+    End Sub
+
+    ''' <summary>
+    ''' DoWork runs on the worker thread. Abort is set only if handing the restore to the UI thread
+    ''' fails here.
+    ''' </summary>
+    Private Sub BackgroundWorker1DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
+        Try
+            RunRestore()
+        Catch ex As Exception
+            Me.DialogResult = DialogResult.Abort
+        End Try
+    End Sub
+
+    Private Sub BackgroundWorker1RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' The timer fires once after the form is shown, and it is disabled before the worker starts. A
+    ''' second tick would call RunWorkerAsync while the worker is busy, which throws
+    ''' InvalidOperationException.
+    ''' </summary>
+    Private Sub TmrLoadTick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrLoad.Tick
+        Me.tmrLoad.Enabled = False
+        Me.BackgroundWorker1.RunWorkerAsync()
+    End Sub
+
+    Private Sub FrmRestoreProgress_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+    End Sub
+End Class
