@@ -22,6 +22,7 @@ Public Class Common
     Public Shared UpdateSoftwareUrl As String = "http://vendor.example/petcontroller.php?qry=version"
     Public Shared DownloadSoftwareUrl As String = Application.StartupPath & "\Updater.exe"
     Public Shared CodeRitUrl As String = "http://vendor.example/"
+    Public Const TelroNexUrl As String = "http://www.telronex.com/album.php"
     Public Shared IntervalSettingFileName = "IntervalSetting.xml"
     Public Shared ClientAlbumDataFileName = "ClientAlbumData.txt"
     Public Shared ClientConfigFileName = "config.ini"

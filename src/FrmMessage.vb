@@ -21,13 +21,13 @@ Public Class FrmMessage
 
         'Uses standard buttons and catage type
         Select Case messageType
-            Case Common.MessageType.Infor
+            Case Common.MessageType.Information
                 picIcon.Image = My.Resources.infor_icon
 
             Case Common.MessageType.Warning
                 picIcon.Image = My.Resources.warning_icon
 
-            Case Common.MessageType.[Error]
+            Case Common.MessageType.Err
                 picIcon.Image = My.Resources.error_icon
         End Select
         ' Started before ShowDialog, which blocks until the form closes.

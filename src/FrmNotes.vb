@@ -15,6 +15,11 @@ Public Class FrmNotes
         AddHandler btnCost.Click, AddressOf BtnCostClick
     End Sub
 
+    Private Sub BtnCostClick(ByVal sender As Object, ByVal e As EventArgs)
+        Dim frm As New FrmExpenditure(petName, petImage)
+        frm.ShowDialog()
+    End Sub
+
     Private Sub BtnCloseClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
         If isChange Then
             If MessageBox.Show("Do you want to save the data?", "Save data", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then

@@ -88,7 +88,7 @@ Module basMain
         ' The download target is a relative name, so the working directory is set to the
         ' executable's folder first.
         ChDir(FileIO.FileSystem.GetParentPath(Application.ExecutablePath))
-        Dim downSuccess As Boolean = New EWebClient().DownloadFileFromURLSync("https://www.vendor.example/Softwares/MPR/IntervalSetting.xml", "IntervalSetting.xml")
+        Dim downSuccess As Boolean = New EWebClient().DownloadFileFromURLSync(My.Settings.IntervalSettingURL, "IntervalSetting.xml")
         If downSuccess Then
             Dim filename As String = $"{Application.StartupPath}\{Common.IntervalSettingFileName}"
             If IO.File.Exists(filename) Then

@@ -4,11 +4,10 @@ Imports EPRO.Library.v3._5.Network
 
 Namespace Modules
 Module basSoftwareUpdater
-    Private Const UpdateSoftwareURL As String = "https://www.vendor.example/Softwares/MPR/mpr.php?qry=version"
     Public Function doWantToUpdateSoftware(silentMode As Boolean) As Boolean
         Dim newVersion As String = String.Empty
         ' In silent mode any available update counts as accepted, without asking.
-        If EPRO.Library.v3._5.Network.Network.CheckForUpdate(UpdateSoftwareURL, FileVersionInfo.GetVersionInfo(Application.ExecutablePath).FileVersion, MyHttpRequest, newVersion) Then
+        If EPRO.Library.v3._5.Network.Network.CheckForUpdate(My.Settings.UpdateSoftwareURL, FileVersionInfo.GetVersionInfo(Application.ExecutablePath).FileVersion, MyHttpRequest, newVersion) Then
 
             If Not silentMode Then
                 Dim resp = MsgBox($"A New Update has been found. Version: {newVersion} {Environment.NewLine}Would you like to download and install the update now?", MsgBoxStyle.SystemModal Or MsgBoxStyle.Question Or MsgBoxStyle.YesNo)

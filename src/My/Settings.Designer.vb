@@ -17,6 +17,28 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("https://www.vendor.example/Softwares/MPR/mpr.php?qry=version")>
+        Public Property UpdateSoftwareURL() As String
+            Get
+                Return CType(Me("UpdateSoftwareURL"), String)
+            End Get
+            Set
+                Me("UpdateSoftwareURL") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("https://www.vendor.example/Softwares/MPR/IntervalSetting.xml")>
+        Public Property IntervalSettingURL() As String
+            Get
+                Return CType(Me("IntervalSettingURL"), String)
+            End Get
+            Set
+                Me("IntervalSettingURL") = value
+            End Set
+        End Property
     End Class
 End Namespace
 
