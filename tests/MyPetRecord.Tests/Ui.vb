@@ -2,7 +2,8 @@ Imports System.Reflection
 
 ''' <summary>
 ''' Runs the program's windows inside a test: answers the modal windows as a user would (message
-''' boxes with Answer, the program's own timed messages closed at once) and records what they said.
+''' boxes with Answer, file and folder dialogs with ChosenPath, the program's own timed messages
+''' closed at once) and records what they said.
 ''' </summary>
 Public Module Ui
     Public ReadOnly Said As New List(Of String)
@@ -10,15 +11,19 @@ Public Module Ui
     ''' <summary>What a file or folder dialog is answered with; Nothing cancels it.</summary>
     Public ChosenPath As String
     Private WithEvents Watch As Timer
+    Private Const Hidden As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
 
     ''' <summary>Where the tests' build put the program's files.</summary>
     Public ReadOnly Property BuildFolder As String = IO.Path.GetDirectoryName(New Uri(GetType(Ui).Assembly.CodeBase).LocalPath)
 
     ''' <summary>
-    ''' A fresh database and no recorded messages, for each test. The program keeps its files beside
-    ''' the running executable, which under the test runner is the runner's own folder.
+    ''' No window open, a fresh database and no recorded messages, for each test. The program keeps
+    ''' its files beside the running executable, which under the test runner is the runner's folder.
     ''' </summary>
     Public Sub Reset()
+        For Each window In Application.OpenForms.Cast(Of Form).ToList()
+            window.Close()
+        Next
         IO.File.Copy(IO.Path.Combine(BuildFolder, "clean.mdb"), IO.Path.Combine(Application.StartupPath, "petRecord.mdb"), True)
         Said.Clear()
         Answer = DialogResult.Yes
@@ -41,10 +46,29 @@ Public Module Ui
         Return Common.GetDataFromDatabase(query)
     End Function
 
+    ''' <summary>Runs a statement, its placeholders bound to the values in order.</summary>
+    Public Sub Run(statement As String, ParamArray values As Object())
+        ' The program's own OleDbCommand, which the tests can't name beside System.Data's.
+        Dim command As Object = Activator.CreateInstance(GetType(FrmMain).Assembly.GetType("System.Data.OleDb.OleDbCommand"))
+        For Each value In values
+            command.Parameters.AddWithValue("@value", value)
+        Next
+        Common.UpdateDatabase(statement, Nothing, command)
+    End Sub
+
     ''' <summary>Calls a private handler of a form, as the click on its button does.</summary>
     Public Sub Click(target As Object, handler As String)
-        target.GetType().GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(target, {target, EventArgs.Empty})
+        target.GetType().GetMethod(handler, Hidden Or BindingFlags.Public).Invoke(target, {target, EventArgs.Empty})
     End Sub
+
+    ''' <summary>Raises a control's own event, such as OnClick or OnDoubleClick, as the mouse does.</summary>
+    Public Sub Raise(control As Control, onEvent As String)
+        GetType(Control).GetMethod(onEvent, Hidden).Invoke(control, {EventArgs.Empty})
+    End Sub
+
+    Public Function OpenForm(Of T As Form)() As T
+        Return Application.OpenForms.OfType(Of T).FirstOrDefault()
+    End Function
 
     Private Sub WatchTick(sender As Object, e As EventArgs) Handles Watch.Tick
         For Each window In Application.OpenForms.Cast(Of Form).ToList()
@@ -52,12 +76,26 @@ Public Module Ui
                 Said.Add(DirectCast(window, FrmMessage).lblTitle.Text)
                 window.Close()
             ElseIf window.GetType().Name = "MessageBoxForm" Then
-                Said.Add(CStr(window.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(window)))
+                Said.Add(CStr(window.GetType().GetField("msgbox_text", Hidden).GetValue(window)))
                 window.DialogResult = Answer
+            ElseIf window.GetType().Name = "DialogForm" Then
+                AnswerFileDialog(window, window.GetType().GetField("owner", Hidden).GetValue(window))
             ElseIf window.GetType() Is GetType(Form) AndAlso window.Modal Then
                 Said.Add(String.Join(" ", window.Controls.OfType(Of Label).Select(Function(l) l.Text)))
                 window.Close()
             End If
         Next
+    End Sub
+
+    Private Sub AnswerFileDialog(window As Form, dialog As CommonDialog)
+        If ChosenPath Is Nothing Then
+            window.DialogResult = DialogResult.Cancel
+        ElseIf TypeOf dialog Is FolderBrowserDialog Then
+            DirectCast(dialog, FolderBrowserDialog).SelectedPath = ChosenPath
+            window.DialogResult = DialogResult.OK
+        Else
+            DirectCast(GetType(FileDialog).GetField("fileNameComboBox", Hidden).GetValue(dialog), ComboBox).Text = ChosenPath
+            DirectCast(GetType(FileDialog).GetField("openSaveButton", Hidden).GetValue(dialog), Button).PerformClick()
+        End If
     End Sub
 End Module

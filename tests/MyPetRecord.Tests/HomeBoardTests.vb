@@ -1,0 +1,132 @@
+Imports System.IO
+
+''' <summary>The home board (FrmMain) and the restore it starts (FrmRestoreProgress).</summary>
+Public Class HomeBoardTests
+    Public Sub New()
+        Ui.Reset()
+    End Sub
+
+    Private Shared Sub AddPets(ParamArray names As String())
+        For Each name In names
+            Ui.Run($"Insert Into pets(fname,dateofbirth,pettype,petbreed,purchasedate,pedigree) Values('{name}','{Now}','Dog','Beagle','{Now}',1)")
+        Next
+    End Sub
+
+    Private Shared Function OpenBoard() As FrmMain
+        Dim board As New FrmMain
+        board.Show()
+        Return board
+    End Function
+
+    Private Shared Function Cards(board As FrmMain) As List(Of PetControl)
+        Return board.pnlBoard.Controls.OfType(Of PetControl).ToList()
+    End Function
+
+    <Fact>
+    Public Sub BoardLaysOutNoneOneTwoAndManyPets()
+        Dim board = OpenBoard()
+        Assert.True(board.picIntro.Visible)
+        Assert.Empty(Cards(board))
+
+        AddPets("Rex")
+        Ui.Run("Insert Into album(fname,scaption,spicture,sdate) Values('Rex','Beach',?,'1/1/2020')", Common.GetByteFromImage(New Bitmap(8, 8)))
+        Ui.Run("Update pets set defaultcaption='Beach' where fname='Rex'")
+        board = OpenBoard()
+        Dim one = Cards(board).Single()
+        Assert.False(board.picIntro.Visible)
+        Assert.Equal(one.Height - 28, one.Width)
+        Assert.Equal(8, one.Image.Width)
+
+        AddPets("Tom")
+        board = OpenBoard()
+        Assert.Equal({"Rex", "Tom"}, Cards(board).Select(Function(c) c.Caption))
+        Assert.Equal(Cards(board)(0).Size, Cards(board)(1).Size)
+        Assert.True(Cards(board)(0).Right < Cards(board)(1).Left)
+
+        AddPets("Ada", "Max")
+        board = OpenBoard()
+        Assert.Equal({New Point(25, 25), New Point(278, 25), New Point(531, 25), New Point(25, 306)}, Cards(board).Select(Function(c) c.Location))
+        Assert.Contains("4 pet(s) loaded", board.Text)
+    End Sub
+
+    <Fact>
+    Public Sub ClickMarksACardAndDoubleClickOpensThePet()
+        AddPets("Rex", "Tom")
+        Dim board = OpenBoard()
+        Dim rex = Cards(board)(0), tom = Cards(board)(1)
+        Ui.Raise(rex, "OnClick")
+        Ui.Raise(tom, "OnClick")
+        Assert.Equal(ComponentFactory.Krypton.Toolkit.PaletteMode.Global, rex.Theme)
+        Assert.Equal(ComponentFactory.Krypton.Toolkit.PaletteMode.ProfessionalOffice2003, tom.Theme)
+
+        Ui.Raise(rex, "OnDoubleClick")
+        Assert.True(board.IsDisposed)
+        Assert.Equal("Rex", Ui.OpenForm(Of FrmPetInformation)().txtPetName.Text)
+    End Sub
+
+    <Fact>
+    Public Sub SearchFindsPetsByName()
+        AddPets("Rex", "Rexa", "Tom")
+        Dim board = OpenBoard()
+        board.txtSearch.Text = "rex"
+        Ui.Click(board, "btnSearch_Click")
+        Assert.Equal({"Rex", "Rexa"}, Cards(board).Select(Function(c) c.Caption))
+        board.txtSearch.Text = ""
+        Ui.Click(board, "btnSearch_Click")
+        Assert.Equal(3, Cards(board).Count)
+    End Sub
+
+    <Fact>
+    Public Sub DeleteAsksForAChosenPetAndConfirmation()
+        AddPets("Rex", "Tom")
+        Dim board = OpenBoard()
+        board.btnDelete.PerformClick()
+        Assert.Contains("Please choose a pet first.", Ui.Said)
+
+        Ui.Raise(Cards(board)(0), "OnClick")
+        Ui.Answer = DialogResult.No
+        board.btnDelete.PerformClick()
+        Assert.Equal(2, Ui.Sql("Select * from pets").Rows.Count)
+
+        Ui.Answer = DialogResult.Yes
+        board.btnDelete.PerformClick()
+        Assert.Contains("Do you want to delete the pet: Rex?", Ui.Said)
+        Assert.Equal({"Tom"}, Cards(board).Select(Function(c) c.Caption))
+        Assert.Equal(1, Ui.Sql("Select * from pets").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub BackupCopiesTheDatabaseToTheChosenFolder()
+        AddPets("Rex")
+        Dim folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+        Ui.ChosenPath = folder
+        OpenBoard().btnBackup.PerformClick()
+        Assert.Equal(File.ReadAllBytes(Path.Combine(Application.StartupPath, "petRecord.mdb")), File.ReadAllBytes(Path.Combine(folder, "backup.eab")))
+        Assert.Contains(Ui.Said, Function(s) s.StartsWith("Database Successfully Back-Up!"))
+    End Sub
+
+    <Fact>
+    Public Sub RestoreAddsTheBackupsPetsAndOverwritesOnlyWhenAsked()
+        AddPets("Rex", "Tom")
+        Ui.Run("Insert Into notes(fname,sdate,snotes) Values('Rex','1/1/2020','From the backup')")
+        Dim backup = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & ".eab")
+        File.Copy(Path.Combine(Application.StartupPath, "petRecord.mdb"), backup)
+        Ui.Run("Delete from pets where fname='Tom'")
+        Ui.Run("Delete from notes")
+        Ui.Run("Update pets set purchasedfrom='Changed' where fname='Rex'")
+        Dim board = OpenBoard()
+        Ui.ChosenPath = backup
+
+        Ui.Answer = DialogResult.No
+        board.btnRestore.PerformClick()
+        Assert.Contains("1 pets added to database", Ui.Said)
+        Assert.Equal({"Rex", "Tom"}, Cards(board).Select(Function(c) c.Caption).OrderBy(Function(n) n))
+        Assert.Equal("Changed", Ui.Sql("Select purchasedfrom from pets where fname='Rex'").Rows(0)(0))
+        Assert.Equal("From the backup", Ui.Sql("Select snotes from notes").Rows(0)(0))
+
+        Ui.Answer = DialogResult.Yes
+        board.btnRestore.PerformClick()
+        Assert.Contains("2 pets added to database", Ui.Said)
+        Assert.Equal("", Ui.Sql("Select purchasedfrom from pets where fname='Rex'").Rows(0)(0))
+    End Sub
+End Class
