@@ -10,6 +10,9 @@ Public Module Ui
     Public Answer As DialogResult = DialogResult.Yes
     ''' <summary>What a file or folder dialog is answered with; Nothing cancels it.</summary>
     Public ChosenPath As String
+    ''' <summary>What a test does with the program's own dialogs as they open, once each.</summary>
+    Public OnDialog As Action(Of Form)
+    Private ReadOnly Handled As New HashSet(Of Form)
     Private WithEvents Watch As Timer
     Private Const Hidden As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
 
@@ -28,6 +31,7 @@ Public Module Ui
         Said.Clear()
         Answer = DialogResult.Yes
         ChosenPath = Nothing
+        OnDialog = Nothing
         If Watch Is Nothing Then
             Watch = New Timer With {.Interval = 50}
             Watch.Start()
@@ -83,6 +87,8 @@ Public Module Ui
             ElseIf window.GetType() Is GetType(Form) AndAlso window.Modal Then
                 Said.Add(String.Join(" ", window.Controls.OfType(Of Label).Select(Function(l) l.Text)))
                 window.Close()
+            ElseIf window.Modal AndAlso OnDialog IsNot Nothing AndAlso Handled.Add(window) Then
+                window.BeginInvoke(OnDialog, window)
             End If
         Next
     End Sub
