@@ -83,6 +83,7 @@ Public Class NotesTests
                           shown.btnClose.PerformClick()
                       End Sub
         OpenNotes().btnCost.PerformClick()
+        Assert.Null(Ui.Fault)
         Assert.Equal("Rex", shown.petName)
         Assert.Equal({"Expenditure Type is empty.", "Cost is empty.", "Save data successfully", "Save data successfully", "Save data successfully"}, Ui.Said.Take(5))
         Assert.Equal({"19.5/119.5", "20.5/120.5", "8/108"}, totals)

@@ -79,6 +79,7 @@ Public Class PetPageTests
                           newType.btnSave.PerformClick()
                       End Sub
         page.btnAddPetType.PerformClick()
+        Assert.Null(Ui.Fault)
         Assert.Equal({"Pet type is empty.", "Save data successfully"}, Ui.Said)
         Assert.Equal({"Cat", "Dog", "", "Others"}, page.cboPetType.Items.Cast(Of String))
 
@@ -91,6 +92,7 @@ Public Class PetPageTests
                           newBreed.btnSave.PerformClick()
                       End Sub
         page.btnAddPetBreed.PerformClick()
+        Assert.Null(Ui.Fault)
         Assert.Equal({"Pet breed is empty.", "Save data successfully"}, Ui.Said)
         page.cboPetType.SelectedItem = "Cat"
         Assert.Equal({"Siamese", "", "Others"}, page.cboPetBreed.Items.Cast(Of String))

@@ -12,6 +12,7 @@ Public Module Ui
     Public ChosenPath As String
     ''' <summary>What a test does with the program's own dialogs as they open, once each.</summary>
     Public OnDialog As Action(Of Form)
+    Public Fault As Exception
     Private ReadOnly Handled As New HashSet(Of Form)
     Private WithEvents Watch As Timer
     Private Const Hidden As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
@@ -28,10 +29,15 @@ Public Module Ui
             window.Close()
         Next
         IO.File.Copy(IO.Path.Combine(BuildFolder, "clean.mdb"), IO.Path.Combine(Application.StartupPath, "petRecord.mdb"), True)
+        IO.Directory.CreateDirectory(IO.Path.Combine(Application.StartupPath, "css"))
+        For Each file In IO.Directory.GetFiles(IO.Path.Combine(BuildFolder, "css"))
+            IO.File.Copy(file, IO.Path.Combine(Application.StartupPath, "css", IO.Path.GetFileName(file)), True)
+        Next
         Said.Clear()
         Answer = DialogResult.Yes
         ChosenPath = Nothing
         OnDialog = Nothing
+        Fault = Nothing
         If Watch Is Nothing Then
             Watch = New Timer With {.Interval = 50}
             Watch.Start()
@@ -70,6 +76,10 @@ Public Module Ui
         GetType(Control).GetMethod(onEvent, Hidden).Invoke(control, {EventArgs.Empty})
     End Sub
 
+    Public Function Find(Of T As Control)(form As Form, name As String) As T
+        Return DirectCast(form.Controls.Find(name, True).Single(), T)
+    End Function
+
     Public Function OpenForm(Of T As Form)() As T
         Return Application.OpenForms.OfType(Of T).FirstOrDefault()
     End Function
@@ -88,9 +98,19 @@ Public Module Ui
                 Said.Add(String.Join(" ", window.Controls.OfType(Of Label).Select(Function(l) l.Text)))
                 window.Close()
             ElseIf window.Modal AndAlso OnDialog IsNot Nothing AndAlso Handled.Add(window) Then
-                window.BeginInvoke(OnDialog, window)
+                window.BeginInvoke(New Action(Sub() Steer(window)))
             End If
         Next
+    End Sub
+
+    ''' <summary>Runs OnDialog; a failure closes the dialog and is raised to the test by Fault.</summary>
+    Private Sub Steer(window As Form)
+        Try
+            OnDialog(window)
+        Catch ex As Exception
+            Fault = ex
+            window.Close()
+        End Try
     End Sub
 
     Private Sub AnswerFileDialog(window As Form, dialog As CommonDialog)
