@@ -86,8 +86,8 @@ Public Module Ui
 
     Private Sub WatchTick(sender As Object, e As EventArgs) Handles Watch.Tick
         For Each window In Application.OpenForms.Cast(Of Form).ToList()
-            If TypeOf window Is FrmMessage Then
-                Said.Add(DirectCast(window, FrmMessage).lblTitle.Text)
+            If TypeOf window Is FrmMessage OrElse TypeOf window Is frmVotingNotAllowed Then
+                Said.Add(Find(Of Label)(window, "lblTitle").Text)
                 window.Close()
             ElseIf window.GetType().Name = "MessageBoxForm" Then
                 Said.Add(CStr(window.GetType().GetField("msgbox_text", Hidden).GetValue(window)))
