@@ -4,7 +4,7 @@ Imports System.IO
 ''' Thumbnail gallery of FrmImageSlider: one CustomPictureBox a picture, laid out in rows that
 ''' scroll. A click opens the picture large in FrmImageViewer.
 ''' </summary>
-Partial Public Class AuthorCodeImageGalleryVb
+Public Class AuthorCodeImageGalleryVb
     Inherits UserControl
 
     Private Const ThumbnailWidth As Integer = 160
@@ -44,7 +44,7 @@ Partial Public Class AuthorCodeImageGalleryVb
         Catch ex As Exception
             thumbnail.Image = My.Resources.Npreview
         End Try
-        ToolTip.SetToolTip(thumbnail, toolTipText)
+        ThumbnailTips.SetToolTip(thumbnail, toolTipText)
         AddHandler thumbnail.Click, Sub() Call New FrmImageViewer().ShowForm(thumbnail.FilePath, isValidTime)
         If allowUpload Then OfferUpload(thumbnail)
         Controls.Add(thumbnail)
@@ -52,10 +52,18 @@ Partial Public Class AuthorCodeImageGalleryVb
     End Sub
 
     ''' <summary>Lets a right-click on the thumbnail send its picture to the online pet album.</summary>
-    Partial Private Sub OfferUpload(ByVal thumbnail As CustomPictureBox)
+    Private Sub OfferUpload(ByVal thumbnail As CustomPictureBox)
+        Dim menu As New ContextMenuStrip
+        menu.Items.Add("Send this picture to the online pet album", Nothing,
+                       Sub()
+                           Dim frm As New frmAlbumOnlineUpload With {.PetName = PetName, .PetBreed = PetBreed}
+                           frm.txtPictureLocation.Text = thumbnail.FilePath
+                           frm.ShowDialog()
+                       End Sub)
+        thumbnail.ContextMenuStrip = menu
     End Sub
 
-    Private ReadOnly Property ToolTip As New ToolTip
+    Private ReadOnly Property ThumbnailTips As New ToolTip
 
     Private Sub PlaceThumbnails()
         Dim perRow As Integer = Math.Max(1, (ClientSize.Width - ThumbnailSpace) \ (ThumbnailWidth + ThumbnailSpace))

@@ -18,26 +18,20 @@ Namespace My
             End Get
         End Property
 
-        <Global.System.Configuration.UserScopedSettingAttribute(),
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
          Global.System.Configuration.DefaultSettingValueAttribute("https://www.vendor.example/Softwares/MPR/mpr.php?qry=version")>
-        Public Property UpdateSoftwareURL() As String
+        Public ReadOnly Property UpdateSoftwareURL() As String
             Get
                 Return CType(Me("UpdateSoftwareURL"), String)
             End Get
-            Set
-                Me("UpdateSoftwareURL") = value
-            End Set
         End Property
 
-        <Global.System.Configuration.UserScopedSettingAttribute(),
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
          Global.System.Configuration.DefaultSettingValueAttribute("https://www.vendor.example/Softwares/MPR/IntervalSetting.xml")>
-        Public Property IntervalSettingURL() As String
+        Public ReadOnly Property IntervalSettingURL() As String
             Get
                 Return CType(Me("IntervalSettingURL"), String)
             End Get
-            Set
-                Me("IntervalSettingURL") = value
-            End Set
         End Property
     End Class
 End Namespace

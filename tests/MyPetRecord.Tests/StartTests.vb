@@ -25,7 +25,7 @@ Public Class StartTests
                                          End Try
                                      End While
                                  End Sub)
-        Global.MyPetRecord.My.MySettings.Default.UpdateSoftwareURL = $"http://127.0.0.1:{port}/mpr.php?qry=version"
+        Global.MyPetRecord.My.MySettings.Default("UpdateSoftwareURL") = $"http://127.0.0.1:{port}/mpr.php?qry=version"
         Return listener
     End Function
 
