@@ -37,11 +37,14 @@ Public Class StartTests
 
     <Fact>
     Public Sub StartStopsAtTheLicenceRefusal()
+        Dim leftOver = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "deleteonstartup", "temp_1")
+        IO.Directory.CreateDirectory(leftOver)
         Using Serve(CurrentVersion)
             Dim splash As New Forms.FrmSplash
             splash.Show()
             Ui.Pump(9000)
             Assert.True(splash.IsDisposed)
+            Assert.False(IO.Directory.Exists(IO.Path.GetDirectoryName(leftOver)))
             Assert.Contains("This software is NOT licensed!", Ui.Said)
             Assert.Contains(Ui.Said, Function(s) s.Contains("refused"))
             Assert.Empty(Application.OpenForms.OfType(Of FrmMain))
