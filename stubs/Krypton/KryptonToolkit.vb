@@ -99,8 +99,8 @@ Namespace Global.ComponentFactory.Krypton.Toolkit
 
         Public Property Image As Image
             Get
-                Dim label = TryCast(_owner, ButtonBase)
-                If label IsNot Nothing Then Return label.Image
+                Dim button = TryCast(_owner, ButtonBase)
+                If button IsNot Nothing Then Return button.Image
                 Return TryCast(_owner, Label)?.Image
             End Get
             Set(value As Image)
