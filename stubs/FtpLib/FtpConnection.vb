@@ -5,8 +5,6 @@ Imports System.Net
 Namespace Global.FtpLib
 
     Public Class FtpConnection
-        Implements IDisposable
-
         Private ReadOnly _credentials As NetworkCredential
         Private ReadOnly _server As String
         Private _root As Uri
@@ -62,10 +60,6 @@ Namespace Global.FtpLib
 
         Public Sub Close()
             _root = Nothing
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Close()
         End Sub
 
         Private Function Resolve(path As String) As String

@@ -10,8 +10,6 @@ Imports Mono.Data.Sqlite
 Namespace Global.System.Data.OleDb
 
     Public Class OleDbConnection
-        Implements IDisposable
-
         Friend ReadOnly Sqlite As SqliteConnection
 
         ''' <summary>Takes the Data Source of a Jet connection string, in either form the program writes.</summary>
@@ -27,10 +25,6 @@ Namespace Global.System.Data.OleDb
 
         Public Sub Close()
             Sqlite.Close()
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Sqlite.Dispose()
         End Sub
     End Class
 
