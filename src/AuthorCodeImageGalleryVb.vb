@@ -2,7 +2,7 @@ Imports System.IO
 
 ''' <summary>
 ''' Thumbnail gallery of FrmImageSlider: one CustomPictureBox a picture, laid out in rows that
-''' scroll. A click opens the picture large in FrmImageViewer.
+''' scroll. A click on a picture opens it large in FrmImageViewer.
 ''' </summary>
 Public Class AuthorCodeImageGalleryVb
     Inherits UserControl
@@ -41,11 +41,12 @@ Public Class AuthorCodeImageGalleryVb
         Try
             ' Read through a copy in memory, so the file stays free to be deleted on closing.
             thumbnail.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(filePath)))
+            ' Only a picture opens large; a file that is no picture keeps the preview and no click.
+            AddHandler thumbnail.Click, Sub() Call New FrmImageViewer().ShowForm(thumbnail.FilePath, isValidTime)
         Catch ex As Exception
             thumbnail.Image = My.Resources.Npreview
         End Try
         ThumbnailTips.SetToolTip(thumbnail, toolTipText)
-        AddHandler thumbnail.Click, Sub() Call New FrmImageViewer().ShowForm(thumbnail.FilePath, isValidTime)
         If allowUpload Then OfferUpload(thumbnail)
         Controls.Add(thumbnail)
         PlaceThumbnails()

@@ -9,7 +9,11 @@ Public Class FrmPrinter
     End Sub
 
     Private Sub BtnPrintClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnPrint.Click
-        webReport.ShowPrintDialog()
+        Try
+            webReport.ShowPrintDialog()
+        Catch ex As Exception
+            Call New FrmMessage().ShowForm("Error", "Action Failed. Please try again later.", Common.MessageType.Err, 3)
+        End Try
     End Sub
 
     Private Sub BtnCloseClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnClose.Click

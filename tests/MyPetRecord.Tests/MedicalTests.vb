@@ -81,13 +81,19 @@ Public Class MedicalTests
         Ui.Run("Insert into vaccinations(fname,vaccinationfor,productused,sdate) values('Rex','Distemper','Nobivac','1/3/2020')")
         Ui.Run("Insert into worming(fname,treatmentfor,productused,sdate) values('Rex','Roundworm','Drontal','1/4/2020')")
         Dim printer As FrmPrinter = Nothing
+        Dim openAfterPrint As Boolean
         Ui.OnDialog = Sub(dialog)
                           printer = DirectCast(dialog, FrmPrinter)
+                          ' No print dialog can be had here, so Print answers with the program's message.
+                          printer.btnPrint.PerformClick()
+                          openAfterPrint = printer.Visible
                           printer.Close()
                       End Sub
         OpenMedicals().btnPrint.PerformClick()
         Assert.Null(Ui.Fault)
         Assert.NotNull(printer)
+        Assert.True(openAfterPrint)
+        Assert.Equal("Action Failed. Please try again later.", Ui.Said.Single())
         Dim html = File.ReadAllText(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "Medical_Report.html"))
         Assert.Contains("Rex - Medical Report", html)
         Assert.Contains(New Date(2019, 3, 4).ToString(), html)

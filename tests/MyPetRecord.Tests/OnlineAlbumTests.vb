@@ -91,11 +91,16 @@ Public Class OnlineAlbumTests
     <Fact>
     Public Sub ClosedUploadPeriodSendsNothing()
         Database.dbExec("UPDATE AdminVotingParams SET openDate='2000-01-01'")
-        SendFromTheAlbum(Sub(upload)
-                             upload.txtEmail.Text = "owner@example.com"
-                             upload.chkTerms.Checked = True
-                             upload.JustUploadToolStripMenuItem.PerformClick()
-                         End Sub)
+        Try
+            SendFromTheAlbum(Sub(upload)
+                                 upload.txtEmail.Text = "owner@example.com"
+                                 upload.chkTerms.Checked = True
+                                 upload.JustUploadToolStripMenuItem.PerformClick()
+                             End Sub)
+        Finally
+            ' The server is left open for a user's upload, as stubs/servers/online-album.sql makes it.
+            Database.dbExec("UPDATE AdminVotingParams SET openDate='2099-12-31'")
+        End Try
         Assert.Contains("Sorry You will have to wait till the next upload period.", Ui.Said)
         Assert.Empty(Rows().Rows)
     End Sub

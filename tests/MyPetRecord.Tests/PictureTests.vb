@@ -161,17 +161,28 @@ Public Class PictureTests
     End Sub
 
     <Fact>
-    Public Sub ScanThumbnailsShowThePreviewForPdfFiles()
+    Public Sub ScanThumbnailsShowThePreviewForPdfFilesAndOpenOnlyPictures()
         Ui.Run("Insert Into scans(fname,scaption,spicture,extension,sdate) Values('Rex','Xray',?,'.jpg','1/1/2020')", File.ReadAllBytes(PictureFile(8, 4)))
         Ui.Run("Insert Into scans(fname,scaption,spicture,extension,sdate) Values('Rex','Report',?,'.pdf','1/1/2020')", Text.Encoding.ASCII.GetBytes("%PDF-1.4"))
         Dim thumbnails As New List(Of Size)
+        Dim viewed As New List(Of Size)
         Ui.OnDialog = Sub(dialog)
-                          thumbnails.AddRange(DirectCast(dialog, FrmImageSlider).AuthorCodeImageGalleryVb1.Controls.OfType(Of CustomPictureBox).Select(Function(b) b.BackgroundImage.Size))
+                          If TypeOf dialog Is FrmImageViewer Then
+                              viewed.Add(DirectCast(dialog, FrmImageViewer).picAlbum.Image.Size)
+                              dialog.Close()
+                              Return
+                          End If
+                          Dim boxes = DirectCast(dialog, FrmImageSlider).AuthorCodeImageGalleryVb1.Controls.OfType(Of CustomPictureBox).ToList()
+                          thumbnails.AddRange(boxes.Select(Function(b) b.BackgroundImage.Size))
+                          Ui.Raise(boxes(1), "OnClick")
+                          Ui.Raise(boxes(0), "OnClick")
                           dialog.Close()
                       End Sub
         Dim scans As New FrmScans With {.petName = "Rex"}
         scans.Show()
         scans.btnViewThumnails.PerformClick()
+        Assert.Null(Ui.Fault)
         Assert.Equal({New Size(8, 4), Global.MyPetRecord.My.Resources.Resources.Npreview.Size}, thumbnails)
+        Assert.Equal({New Size(8, 4)}, viewed)
     End Sub
 End Class
