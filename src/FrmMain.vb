@@ -39,7 +39,9 @@ Public Class FrmMain
             ElseIf result = MsgBoxResult.No Then
                 frmRestoreProgress.OverWriteRec = False
             Else
-                ' Cancel leaves before any file is copied.
+                ' Cancel leaves before any file is copied. The progress form is disposed unshown, so
+                ' its timer never starts the restore.
+                frmRestoreProgress.Dispose()
                 Exit Sub
             End If
             ' The chosen backup overwrites sRecord.mdb before the progress form opens.

@@ -95,20 +95,15 @@ Public Class FrmRestoreProgress
                 sBreed.Add(row("scaption"))
             Next
 
-            ' Each queued insert gets one @spicture parameter, added in the same order as sQuery.
-            ' The nth parameter belongs to the nth insert, so the two lists must stay in step.
-            Dim albumCmd As New OleDbCommand
+            ' Each picture insert runs alone, with a command that holds only its own row's
+            ' @spicture, since placeholders are bound by position.
             For Each row As DataRow In Common.GetAllDataFromTable("album", sCon).Rows
                 If Not sBreed.Contains(row("scaption")) Then
-                    sQuery.Add("Insert Into album(fname,sCaption,sDescription,spicture,sDate) Values('" & SqlText(row("fname")) & "','" & SqlText(row("sCaption")) & "','" & SqlText(row("sDescription")) & "', " & "@spicture,'" & DateTime.Parse(row("sDate")) & "')")
+                    Dim albumCmd As New OleDbCommand
                     albumCmd.Parameters.AddWithValue("@spicture", row("spicture"))
+                    Common.ExcuteManyQuery(New List(Of String) From {"Insert Into album(fname,sCaption,sDescription,spicture,sDate) Values('" & SqlText(row("fname")) & "','" & SqlText(row("sCaption")) & "','" & SqlText(row("sDescription")) & "', " & "@spicture,'" & DateTime.Parse(row("sDate")) & "')"}, Nothing, albumCmd)
                 End If
             Next
-            ' Every table is guarded by a count check, so no batch runs when there is nothing to
-            ' insert.
-            If sQuery.Count > 0 Then
-                Common.ExcuteManyQuery(sQuery, Nothing, albumCmd)
-            End If
 
             lblStat.Text = "Updating Pet Award Database..."
             Thread.Sleep(600)
@@ -116,14 +111,11 @@ Public Class FrmRestoreProgress
 
             ' Awards are not checked against the live data, so every backup award is inserted on
             ' each run.
-            Dim awardCmd As New OleDbCommand
             For Each row As DataRow In Common.GetAllDataFromTable("awards", sCon).Rows
-                sQuery.Add("Insert Into awards(fname,award,spicture,prize,sdate) Values('" & SqlText(row("fname")) & "','" & SqlText(row("award")) & "'," & "@spicture,'" & SqlText(row("prize")) & "','" & DateTime.Parse(row("sdate")) & "')")
+                Dim awardCmd As New OleDbCommand
                 awardCmd.Parameters.AddWithValue("@spicture", row("spicture"))
+                Common.ExcuteManyQuery(New List(Of String) From {"Insert Into awards(fname,award,spicture,prize,sdate) Values('" & SqlText(row("fname")) & "','" & SqlText(row("award")) & "'," & "@spicture,'" & SqlText(row("prize")) & "','" & DateTime.Parse(row("sdate")) & "')"}, Nothing, awardCmd)
             Next
-            If sQuery.Count > 0 Then
-                Common.ExcuteManyQuery(sQuery, Nothing, awardCmd)
-            End If
 
             lblStat.Text = "Updating Pet Expenditures Database..."
             Thread.Sleep(600)
@@ -208,15 +200,12 @@ Public Class FrmRestoreProgress
 
             ' Scans are not checked against the live data either, so every backup scan is inserted
             ' on each run.
-            Dim scanCmd As New OleDbCommand
             For Each row As DataRow In Common.GetAllDataFromTable("scans", sCon).Rows
-                sQuery.Add("Insert Into scans(fname,scaption,sDescription,spicture,extension,sdate) Values('" & SqlText(row("fname")) & "','" & _
-                           SqlText(row("scaption")) & "','" & SqlText(row("sDescription")) & "'," & "@spicture,'" & SqlText(row("extension")) & "','" & DateTime.Parse(row("sdate")) & "')")
+                Dim scanCmd As New OleDbCommand
                 scanCmd.Parameters.AddWithValue("@spicture", row("spicture"))
+                Common.ExcuteManyQuery(New List(Of String) From {"Insert Into scans(fname,scaption,sDescription,spicture,extension,sdate) Values('" & SqlText(row("fname")) & "','" & _
+                           SqlText(row("scaption")) & "','" & SqlText(row("sDescription")) & "'," & "@spicture,'" & SqlText(row("extension")) & "','" & DateTime.Parse(row("sdate")) & "')"}, Nothing, scanCmd)
             Next
-            If sQuery.Count > 0 Then
-                Common.ExcuteManyQuery(sQuery, Nothing, scanCmd)
-            End If
 
             lblStat.Text = "Updating Vaccinations Database..."
             Thread.Sleep(600)

@@ -109,10 +109,19 @@ Public Class HomeBoardTests
     Public Sub RestoreAddsTheBackupsPetsAndOverwritesOnlyWhenAsked()
         AddPets("Rex", "Tom")
         Ui.Run("Insert Into notes(fname,sdate,snotes) Values('Rex','1/1/2020','From the backup')")
+        For Each name In {"Beach", "Park"}
+            ' Each row's picture is its own name's bytes.
+            Ui.Run($"Insert Into album(fname,scaption,spicture,sdate) Values('Rex','{name}',?,'1/1/2020')", Text.Encoding.ASCII.GetBytes(name))
+            Ui.Run($"Insert Into awards(fname,award,spicture,sdate) Values('Rex','{name}',?,'1/1/2020')", Text.Encoding.ASCII.GetBytes(name))
+            Ui.Run($"Insert Into scans(fname,scaption,spicture,extension,sdate) Values('Rex','{name}',?,'.jpg','1/1/2020')", Text.Encoding.ASCII.GetBytes(name))
+        Next
         Dim backup = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & ".eab")
         File.Copy(Path.Combine(Application.StartupPath, "petRecord.mdb"), backup)
         Ui.Run("Delete from pets where fname='Tom'")
         Ui.Run("Delete from notes")
+        Ui.Run("Delete from album")
+        Ui.Run("Delete from awards")
+        Ui.Run("Delete from scans")
         Ui.Run("Update pets set purchasedfrom='Changed' where fname='Rex'")
         Dim board = OpenBoard()
         Ui.ChosenPath = backup
@@ -123,10 +132,33 @@ Public Class HomeBoardTests
         Assert.Equal({"Rex", "Tom"}, Cards(board).Select(Function(c) c.Caption).OrderBy(Function(n) n))
         Assert.Equal("Changed", Ui.Sql("Select purchasedfrom from pets where fname='Rex'").Rows(0)(0))
         Assert.Equal("From the backup", Ui.Sql("Select snotes from notes").Rows(0)(0))
+        For Each query In {"Select scaption,spicture from album", "Select award,spicture from awards", "Select scaption,spicture from scans"}
+            Dim rows = Ui.Sql(query).Rows.Cast(Of DataRow)
+            Assert.Equal(2, rows.Count)
+            Assert.All(rows, Sub(row) Assert.Equal(Text.Encoding.ASCII.GetBytes(CStr(row(0))), row(1)))
+        Next
 
         Ui.Answer = DialogResult.Yes
         board.btnRestore.PerformClick()
         Assert.Contains("2 pets added to database", Ui.Said)
         Assert.Equal("", Ui.Sql("Select purchasedfrom from pets where fname='Rex'").Rows(0)(0))
+    End Sub
+
+    <Fact>
+    Public Sub RestoreCancelLeavesTheDatabaseAsItWas()
+        AddPets("Rex")
+        Dim backup = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & ".eab")
+        File.Copy(Path.Combine(Application.StartupPath, "petRecord.mdb"), backup)
+        ' An earlier restore's copy beside the program.
+        File.Copy(backup, Path.Combine(Application.StartupPath, "sRecord.mdb"), True)
+        Ui.Run("Delete from pets")
+        Dim board = OpenBoard()
+        Ui.ChosenPath = backup
+        Ui.Answer = DialogResult.Cancel
+        board.btnRestore.PerformClick()
+        ' Past the progress form's timer and the restore's first steps.
+        Ui.Pump(3000)
+        Assert.Equal({"Would you like to overwrite any record if it already exist?"}, Ui.Said)
+        Assert.Empty(Ui.Sql("Select * from pets").Rows)
     End Sub
 End Class
