@@ -89,7 +89,6 @@ Public Class FrmRestoreProgress
 
             lblStat.Text = "Updating Pet Album Database..."
             Thread.Sleep(600)
-            sQuery.Clear()
             sBreed.Clear()
             For Each row As DataRow In Common.GetAllDataFromTable("album", dCon).Rows
                 sBreed.Add(row("scaption"))
@@ -107,7 +106,6 @@ Public Class FrmRestoreProgress
 
             lblStat.Text = "Updating Pet Award Database..."
             Thread.Sleep(600)
-            sQuery.Clear()
 
             ' Awards are not checked against the live data, so every backup award is inserted on
             ' each run.
@@ -196,7 +194,6 @@ Public Class FrmRestoreProgress
 
             lblStat.Text = "Updating Pet Scans Database..."
             Thread.Sleep(600)
-            sQuery.Clear()
 
             ' Scans are not checked against the live data either, so every backup scan is inserted
             ' on each run.
