@@ -35,6 +35,10 @@ Public Class frmVotingNotAllowed
     End Sub
 
     Private Sub cmdTelroNex_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTelroNex.Click
-        System.Diagnostics.Process.Start("http://www.telronex.com/album.php")
+        Try
+            System.Diagnostics.Process.Start("http://www.telronex.com/album.php")
+        Catch ex As Exception
+
+        End Try
     End Sub
 End Class

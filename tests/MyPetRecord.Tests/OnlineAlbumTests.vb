@@ -91,6 +91,8 @@ Public Class OnlineAlbumTests
     <Fact>
     Public Sub ClosedUploadPeriodSendsNothing()
         Database.dbExec("UPDATE AdminVotingParams SET openDate='2000-01-01'")
+        ' The closed-period window's TelroNex button is clicked; SendFromTheAlbum fails on anything it raises.
+        Ui.OnMessage = Sub(message) DirectCast(message, frmVotingNotAllowed).cmdTelroNex.PerformClick()
         Try
             SendFromTheAlbum(Sub(upload)
                                  upload.txtEmail.Text = "owner@example.com"

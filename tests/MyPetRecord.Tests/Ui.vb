@@ -12,6 +12,8 @@ Public Module Ui
     Public ChosenPath As String
     ''' <summary>What a test does with the program's own dialogs as they open, once each.</summary>
     Public OnDialog As Action(Of Form)
+    ''' <summary>What a test does with the program's timed messages before they are read and closed.</summary>
+    Public OnMessage As Action(Of Form)
     Public Fault As Exception
     Private ReadOnly Handled As New HashSet(Of Form)
     Private WithEvents Watch As Timer
@@ -37,6 +39,7 @@ Public Module Ui
         Answer = DialogResult.Yes
         ChosenPath = Nothing
         OnDialog = Nothing
+        OnMessage = Nothing
         Fault = Nothing
         If Watch Is Nothing Then
             Watch = New Timer With {.Interval = 50}
@@ -87,6 +90,7 @@ Public Module Ui
     Private Sub WatchTick(sender As Object, e As EventArgs) Handles Watch.Tick
         For Each window In Application.OpenForms.Cast(Of Form).ToList()
             If TypeOf window Is FrmMessage OrElse TypeOf window Is frmVotingNotAllowed Then
+                If OnMessage IsNot Nothing Then Steer(window, OnMessage)
                 Said.Add(Find(Of Label)(window, "lblTitle").Text)
                 window.Close()
             ElseIf window.GetType().Name = "MessageBoxForm" Then
@@ -98,15 +102,15 @@ Public Module Ui
                 Said.Add(String.Join(" ", window.Controls.OfType(Of Label).Select(Function(l) l.Text)))
                 window.Close()
             ElseIf window.Modal AndAlso OnDialog IsNot Nothing AndAlso Handled.Add(window) Then
-                window.BeginInvoke(New Action(Sub() Steer(window)))
+                window.BeginInvoke(New Action(Sub() Steer(window, OnDialog)))
             End If
         Next
     End Sub
 
-    ''' <summary>Runs OnDialog; a failure closes the dialog and is raised to the test by Fault.</summary>
-    Private Sub Steer(window As Form)
+    ''' <summary>Runs a test's steps on a window; a failure closes it and is raised to the test by Fault.</summary>
+    Private Sub Steer(window As Form, steps As Action(Of Form))
         Try
-            OnDialog(window)
+            steps(window)
         Catch ex As Exception
             Fault = ex
             window.Close()
