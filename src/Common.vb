@@ -41,16 +41,16 @@ Public Class Common
     Public Shared Function ReadXml(ByVal xmlFilePath As String, ByVal keyName As String) As String
 
         If File.Exists(xmlFilePath) Then
-            Dim xmlReader As Xml.XmlReader
-            xmlReader = New Xml.XmlTextReader(xmlFilePath) With {.XmlResolver = Nothing}
-            While xmlReader.Read()
-                Select Case xmlReader.NodeType
-                    Case Xml.XmlNodeType.Element
-                        If xmlReader.Name = keyName Then
-                            Return xmlReader.ReadInnerXml.ToString()
-                        End If
-                End Select
-            End While
+            Using xmlReader As Xml.XmlReader = New Xml.XmlTextReader(xmlFilePath) With {.XmlResolver = Nothing}
+                While xmlReader.Read()
+                    Select Case xmlReader.NodeType
+                        Case Xml.XmlNodeType.Element
+                            If xmlReader.Name = keyName Then
+                                Return xmlReader.ReadInnerXml.ToString()
+                            End If
+                    End Select
+                End While
+            End Using
         End If
         Return ""
     End Function
@@ -85,7 +85,7 @@ Public Class Common
         If Not ftpConnection.FileExists(fileName) Then Return fileName
         Dim rawFileName As String
         Dim copyNo As Integer
-        If fileName.IndexOf("(") = -1 Then
+        If Not fileName.Substring(0, fileName.Length - 4) Like "*(#)" Then
             fileName = fileName.Substring(0, fileName.Length - 4) & "(2)" & fileName.Substring(fileName.Length - 4)
         Else
             rawFileName = fileName.Substring(0, fileName.Length - 6)
@@ -248,13 +248,13 @@ Public Class Common
             moProcessor = Nothing
         Catch ex As Exception
         End Try
-        Return Nothing
+        Return GetProcessorID
 
     End Function
 
     Public Shared Function IsEmail(ByVal email As String) As Boolean
 
-        Static exp As System.Text.RegularExpressions.Regex = New System.Text.RegularExpressions.Regex("^[_a-z0-9-]+(.[a-z0-9-]+)@[a-z0-9-]+(.[a-z0-9-]+)*(.[a-z]{2,4})$")
+        Static exp As System.Text.RegularExpressions.Regex = New System.Text.RegularExpressions.Regex("^[_a-z0-9-]+(\.[a-z0-9-]+)*@[a-z0-9-]+(\.[a-z0-9-]+)*(\.[a-z]{2,4})$", RegexOptions.IgnoreCase)
 
         Return exp.IsMatch(email)
 
@@ -402,7 +402,7 @@ ExtractStringFromHtml_Error:
     Public Shared Function CompareDBVersionWithSQL(Optional ByVal con As OleDbConnection = Nothing) As Boolean
         Dim filePath As String = Application.StartupPath & "\SQLEdit.sql"
         Dim dt As DataTable = GetAllDataFromTable("db")
-        Dim sqlString As String = File.OpenText(filePath).ReadToEnd
+        Dim sqlString As String = File.ReadAllText(filePath)
         Try
             If Val(sqlString) > dt.Rows(0).Item(1) Then
                 Return False
@@ -423,8 +423,11 @@ ExtractStringFromHtml_Error:
         command.CommandText = _SQL
         command.Connection = con
         command.CommandType = CommandType.Text
-        command.ExecuteNonQuery()
-        con.Close()
+        Try
+            command.ExecuteNonQuery()
+        Finally
+            con.Close()
+        End Try
     End Sub
 
     Public Shared Sub FillCombobox(ByVal combobox As ComponentFactory.Krypton.Toolkit.KryptonComboBox, ByVal query As String, Optional ByVal isClear As Boolean = True)

@@ -45,7 +45,14 @@ Public Class FrmMain
                 Exit Sub
             End If
             ' The chosen backup overwrites sRecord.mdb before the progress form opens.
-            IO.File.Copy(openFile.FileName, Application.StartupPath + "\sRecord.mdb", True)
+            Try
+                IO.File.Copy(openFile.FileName, Application.StartupPath + "\sRecord.mdb", True)
+            Catch ex As Exception
+                frmRestoreProgress.Dispose()
+                Dim msg As New FrmMessage
+                msg.ShowForm("Error", "Can't restore database.", Common.MessageType.Err, 3)
+                Exit Sub
+            End Try
             If frmRestoreProgress.ShowDialog() = DialogResult.OK Then
                 Try
                     ' The board is reloaded only when the restore form reports OK.
@@ -75,6 +82,8 @@ Public Class FrmMain
             Dim ctrl As Control = pnlBoard.Controls.Item(i)
             If (TypeOf (ctrl) Is PetControl) Then
                 pnlBoard.Controls.Remove(ctrl)
+                CType(ctrl, PetControl).Image?.Dispose()
+                ctrl.Dispose()
             End If
         Next i
         ' Later refreshes reset the title here without going through basMain.GetEditedText.
@@ -276,6 +285,7 @@ Public Class FrmMain
             Try
                 ' Deletes every pet row with this name.
                 Common.UpdateDatabase("Delete from pets where fname='" + Replace(_currentPetName, "'", "''") + "'", Nothing, Nothing)
+                _currentPetName = ""
                 RefreshPetsList(Common.GetDataFromDatabase("Select fname,defaultcaption from pets", Nothing))
                 ' Clearing the search box keeps it from showing a filter that no longer applies to
                 ' the freshly loaded list.

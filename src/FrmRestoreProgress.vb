@@ -16,21 +16,24 @@ Public Class FrmRestoreProgress
     End Function
 
     Private Delegate Sub RunRestoreInvoker()
+
+    ''' <summary>
+    ''' Shows a step of the restore, which runs on the worker thread, in lblStat on the UI thread.
+    ''' </summary>
+    Private Sub ShowStat(ByVal text As String)
+        Me.Invoke(New RunRestoreInvoker(Sub() lblStat.Text = text))
+    End Sub
+
     Private Sub RunRestore()
-        If Me.InvokeRequired Then
-            ' The restore touches lblStat and DialogResult, so it is re-posted to the UI thread.
-            ' BeginInvoke returns at once and does not wait for the restore to finish.
-            Me.BeginInvoke(New RunRestoreInvoker(AddressOf RunRestore))
-        Else
             Dim sCon = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Persist Security Info=False;Data Source=" & Application.StartupPath & "\sRecord.mdb;Jet OLEDB:Database Password='DB_PASSWORD_PLACEHOLDER'")
             Dim dCon = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Persist Security Info=False;Data Source=" & Application.StartupPath & "\petRecord.mdb;Jet OLEDB:Database Password='DB_PASSWORD_PLACEHOLDER'")
             Dim sData = New DataTable
-            lblStat.Text = "Updating Pet Breed Database..."
+            ShowStat("Updating Pet Breed Database...")
             Thread.Sleep(600)
             Dim sQuery As New List(Of String)
             Dim sBreed As New List(Of String)
             ' sBreed is reused for each table as the list of key values already in the live data.
-            ' A backup row is skipped when its single key column matches any of them.
+            ' A backup row is skipped when its key matches any of them.
             For Each row As DataRow In Common.GetAllDataFromTable("PetBreed", dCon).Rows
                 sBreed.Add(row("PetBreed"))
             Next
@@ -43,7 +46,7 @@ Public Class FrmRestoreProgress
                 Common.ExcuteManyQuery(sQuery, Nothing, Nothing)
             End If
 
-            lblStat.Text = "Searching for Pets Record..."
+            ShowStat("Searching for Pets Record...")
             Thread.Sleep(600)
             sQuery.Clear()
             sData.Clear()
@@ -87,7 +90,7 @@ Public Class FrmRestoreProgress
                 Recout = Common.ExcuteManyQuery(sQuery, Nothing, Nothing)
             End If
 
-            lblStat.Text = "Updating Pet Album Database..."
+            ShowStat("Updating Pet Album Database...")
             Thread.Sleep(600)
             sBreed.Clear()
             For Each row As DataRow In Common.GetAllDataFromTable("album", dCon).Rows
@@ -104,29 +107,34 @@ Public Class FrmRestoreProgress
                 End If
             Next
 
-            lblStat.Text = "Updating Pet Award Database..."
+            ShowStat("Updating Pet Award Database...")
             Thread.Sleep(600)
 
-            ' Awards are not checked against the live data, so every backup award is inserted on
-            ' each run.
+            ' An award already in the live data, the same pet, award and date, is not inserted again.
+            sBreed.Clear()
+            For Each row As DataRow In Common.GetAllDataFromTable("awards", dCon).Rows
+                sBreed.Add(row("fname") & "|" & row("award") & "|" & row("sdate"))
+            Next
             For Each row As DataRow In Common.GetAllDataFromTable("awards", sCon).Rows
+                If Not sBreed.Contains(row("fname") & "|" & row("award") & "|" & row("sdate")) Then
                 Dim awardCmd As New OleDbCommand
                 awardCmd.Parameters.AddWithValue("@spicture", row("spicture"))
                 Common.ExcuteManyQuery(New List(Of String) From {"Insert Into awards(fname,award,spicture,prize,sdate) Values('" & SqlText(row("fname")) & "','" & SqlText(row("award")) & "'," & "@spicture,'" & SqlText(row("prize")) & "','" & DateTime.Parse(row("sdate")) & "')"}, Nothing, awardCmd)
+                End If
             Next
 
-            lblStat.Text = "Updating Pet Expenditures Database..."
+            ShowStat("Updating Pet Expenditures Database...")
             Thread.Sleep(600)
             sQuery.Clear()
             sBreed.Clear()
             For Each row As DataRow In Common.GetAllDataFromTable("expenditures", dCon).Rows
-                ' Dated tables match on sdate alone, ignoring fname. A backup entry is skipped
-                ' whenever any live entry has the same date, even for another pet.
-                sBreed.Add(row("sdate"))
+                ' Dated tables match on the pet and the date, so a backup entry is skipped only
+                ' when a live entry of the same pet has the same date.
+                sBreed.Add(row("fname") & "|" & row("sdate"))
             Next
 
             For Each row As DataRow In Common.GetAllDataFromTable("expenditures", sCon).Rows
-                If Not sBreed.Contains(row("sdate")) Then
+                If Not sBreed.Contains(row("fname") & "|" & row("sdate")) Then
                     ' Cost goes through Double.Parse, so it is also written in the current
                     ' culture's number format.
                     sQuery.Add("Insert Into expenditures(fname,expendituretype,cost,notes,sdate) Values('" & SqlText(row("fname")) & "','" & SqlText(row("expendituretype")) & "','" & Double.Parse(row("cost")) & "','" & SqlText(row("notes")) & "','" & DateTime.Parse(row("sdate")) & "')")
@@ -136,16 +144,16 @@ Public Class FrmRestoreProgress
                 Common.ExcuteManyQuery(sQuery, Nothing, Nothing)
             End If
 
-            lblStat.Text = "Updating Health Issues Database..."
+            ShowStat("Updating Health Issues Database...")
             Thread.Sleep(600)
             sQuery.Clear()
             sBreed.Clear()
             For Each row As DataRow In Common.GetAllDataFromTable("healthissues", dCon).Rows
-                sBreed.Add(row("sdate"))
+                sBreed.Add(row("fname") & "|" & row("sdate"))
             Next
 
             For Each row As DataRow In Common.GetAllDataFromTable("healthissues", sCon).Rows
-                If Not sBreed.Contains(row("sdate")) Then
+                If Not sBreed.Contains(row("fname") & "|" & row("sdate")) Then
                     sQuery.Add("Insert Into healthissues(fname,problem,saction,sresult,sdate) Values('" & _
                                SqlText(row("fname")) & "','" & SqlText(row("problem")) & "','" & SqlText(row("saction")) & "','" & SqlText(row("sresult")) & "','" & DateTime.Parse(row("sdate")) & "')")
                 End If
@@ -154,7 +162,7 @@ Public Class FrmRestoreProgress
                 Common.ExcuteManyQuery(sQuery, Nothing, Nothing)
             End If
 
-            lblStat.Text = "Updating Pet Medical Record Database..."
+            ShowStat("Updating Pet Medical Record Database...")
             Thread.Sleep(600)
             sQuery.Clear()
             sBreed.Clear()
@@ -174,16 +182,16 @@ Public Class FrmRestoreProgress
                 Common.ExcuteManyQuery(sQuery, Nothing, Nothing)
             End If
 
-            lblStat.Text = "Updating Pet Notes Database..."
+            ShowStat("Updating Pet Notes Database...")
             Thread.Sleep(600)
             sQuery.Clear()
             sBreed.Clear()
             For Each row As DataRow In Common.GetAllDataFromTable("notes", dCon).Rows
-                sBreed.Add(row("sdate"))
+                sBreed.Add(row("fname") & "|" & row("sdate"))
             Next
 
             For Each row As DataRow In Common.GetAllDataFromTable("notes", sCon).Rows
-                If Not sBreed.Contains(row("sdate")) Then
+                If Not sBreed.Contains(row("fname") & "|" & row("sdate")) Then
                     sQuery.Add("Insert Into notes(fname,sdate,snotes) Values('" & SqlText(row("fname")) & "','" & DateTime.Parse(row("sdate")) & "','" & SqlText(row("snotes")) & "')")
 
                 End If
@@ -192,28 +200,33 @@ Public Class FrmRestoreProgress
                 Common.ExcuteManyQuery(sQuery, Nothing, Nothing)
             End If
 
-            lblStat.Text = "Updating Pet Scans Database..."
+            ShowStat("Updating Pet Scans Database...")
             Thread.Sleep(600)
 
-            ' Scans are not checked against the live data either, so every backup scan is inserted
-            ' on each run.
+            ' A scan already in the live data, the same pet, caption and date, is not inserted again.
+            sBreed.Clear()
+            For Each row As DataRow In Common.GetAllDataFromTable("scans", dCon).Rows
+                sBreed.Add(row("fname") & "|" & row("scaption") & "|" & row("sdate"))
+            Next
             For Each row As DataRow In Common.GetAllDataFromTable("scans", sCon).Rows
+                If Not sBreed.Contains(row("fname") & "|" & row("scaption") & "|" & row("sdate")) Then
                 Dim scanCmd As New OleDbCommand
                 scanCmd.Parameters.AddWithValue("@spicture", row("spicture"))
                 Common.ExcuteManyQuery(New List(Of String) From {"Insert Into scans(fname,scaption,sDescription,spicture,extension,sdate) Values('" & SqlText(row("fname")) & "','" & _
                            SqlText(row("scaption")) & "','" & SqlText(row("sDescription")) & "'," & "@spicture,'" & SqlText(row("extension")) & "','" & DateTime.Parse(row("sdate")) & "')"}, Nothing, scanCmd)
+                End If
             Next
 
-            lblStat.Text = "Updating Vaccinations Database..."
+            ShowStat("Updating Vaccinations Database...")
             Thread.Sleep(600)
             sQuery.Clear()
             sBreed.Clear()
             For Each row As DataRow In Common.GetAllDataFromTable("vaccinations", dCon).Rows
-                sBreed.Add(row("sdate"))
+                sBreed.Add(row("fname") & "|" & row("sdate"))
             Next
 
             For Each row As DataRow In Common.GetAllDataFromTable("vaccinations", sCon).Rows
-                If Not sBreed.Contains(row("sdate")) Then
+                If Not sBreed.Contains(row("fname") & "|" & row("sdate")) Then
                     sQuery.Add("Insert Into vaccinations(fname,vaccinationfor,productused,sdate) Values('" & SqlText(row("fname")) & "','" & SqlText(row("vaccinationfor")) & "','" & SqlText(row("productused")) & "','" & DateTime.Parse(row("sdate")) & "')")
                 End If
             Next
@@ -221,16 +234,16 @@ Public Class FrmRestoreProgress
                 Common.ExcuteManyQuery(sQuery, Nothing, Nothing)
             End If
 
-            lblStat.Text = "Updating Pet Visits Database..."
+            ShowStat("Updating Pet Visits Database...")
             Thread.Sleep(600)
             sQuery.Clear()
             sBreed.Clear()
             For Each row As DataRow In Common.GetAllDataFromTable("vetvisits", dCon).Rows
-                sBreed.Add(row("sdate"))
+                sBreed.Add(row("fname") & "|" & row("sdate"))
             Next
 
             For Each row As DataRow In Common.GetAllDataFromTable("vetvisits", sCon).Rows
-                If Not sBreed.Contains(row("sdate")) Then
+                If Not sBreed.Contains(row("fname") & "|" & row("sdate")) Then
                     sQuery.Add("Insert Into vetvisits(fname,reason,treatment,medication,sdate) Values('" & SqlText(row("fname")) & "','" & SqlText(row("reason")) & "','" & _
                                SqlText(row("treatment")) & "','" & SqlText(row("medication")) & "','" & DateTime.Parse(row("sdate")) & "')")
                 End If
@@ -239,16 +252,16 @@ Public Class FrmRestoreProgress
                 Common.ExcuteManyQuery(sQuery, Nothing, Nothing)
             End If
 
-            lblStat.Text = "Updating Pet Worming Database..."
+            ShowStat("Updating Pet Worming Database...")
             Thread.Sleep(600)
             sQuery.Clear()
             sBreed.Clear()
             For Each row As DataRow In Common.GetAllDataFromTable("worming", dCon).Rows
-                sBreed.Add(row("sdate"))
+                sBreed.Add(row("fname") & "|" & row("sdate"))
             Next
 
             For Each row As DataRow In Common.GetAllDataFromTable("worming", sCon).Rows
-                If Not sBreed.Contains(row("sdate")) Then
+                If Not sBreed.Contains(row("fname") & "|" & row("sdate")) Then
                     sQuery.Add("Insert Into worming(fname,treatmentfor,productused,sdate) Values('" & SqlText(row("fname")) & "','" & SqlText(row("treatmentfor")) & "','" & _
                                SqlText(row("productused")) & "','" & DateTime.Parse(row("sdate")) & "')")
                 End If
@@ -257,7 +270,7 @@ Public Class FrmRestoreProgress
                 Common.ExcuteManyQuery(sQuery, Nothing, Nothing)
             End If
 
-            lblStat.Text = "Updating Vets Database..."
+            ShowStat("Updating Vets Database...")
             Thread.Sleep(600)
             sQuery.Clear()
             sBreed.Clear()
@@ -278,17 +291,18 @@ Public Class FrmRestoreProgress
 
             dCon = Nothing
             sCon = Nothing
-            lblStat.Text = "Pet Database has been Updated!!!"
-            Dim msg As New FrmMessage
-            msg.ShowForm("Database Successfully Restored!", Recout & " pets added to database", Common.MessageType.Information, 3)
-            Me.DialogResult = DialogResult.OK
-        End If
+            ShowStat("Pet Database has been Updated!!!")
+            ' The message and the result belong to the UI thread, which waits here for them.
+            Me.Invoke(New RunRestoreInvoker(Sub()
+                                                Dim msg As New FrmMessage
+                                                msg.ShowForm("Database Successfully Restored!", Recout & " pets added to database", Common.MessageType.Information, 3)
+                                                Me.DialogResult = DialogResult.OK
+                                            End Sub))
 
     End Sub
 
     ''' <summary>
-    ''' DoWork runs on the worker thread. Abort is set only if handing the restore to the UI thread
-    ''' fails here.
+    ''' DoWork runs the restore on the worker thread. Abort is set if any step of it fails.
     ''' </summary>
     Private Sub BackgroundWorker1DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
         Try

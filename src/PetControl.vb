@@ -22,7 +22,7 @@ Public Class PetControl
     End Property
     <System.ComponentModel.Browsable(True), _
     System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Always), _
-    System.ComponentModel.DesignerSerializationVisibilityAttribute(System.ComponentModel.DesignerSerializationVisibility.Content), _
+    System.ComponentModel.DesignerSerializationVisibilityAttribute(System.ComponentModel.DesignerSerializationVisibility.Visible), _
     System.ComponentModel.Description("Caption for Pet Control"), _
     System.ComponentModel.Category("Data")> _
     Public Property Caption As String
@@ -38,7 +38,7 @@ Public Class PetControl
     End Property
     <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Always), _
     System.ComponentModel.Browsable(True), _
-    System.ComponentModel.DesignerSerializationVisibilityAttribute(System.ComponentModel.DesignerSerializationVisibility.Content), _
+    System.ComponentModel.DesignerSerializationVisibilityAttribute(System.ComponentModel.DesignerSerializationVisibility.Visible), _
     System.ComponentModel.Description("Theme for Pet Control"), _
     System.ComponentModel.Category("Data")> _
     Public Property Theme As ComponentFactory.Krypton.Toolkit.PaletteMode

@@ -108,17 +108,21 @@ Public Class HomeBoardTests
     <Fact>
     Public Sub RestoreAddsTheBackupsPetsAndOverwritesOnlyWhenAsked()
         AddPets("Rex", "Tom")
-        Ui.Run("Insert Into notes(fname,sdate,snotes) Values('Rex','1/1/2020','From the backup')")
+        ' Dates as the program writes them, in the culture's own text.
+        Dim day = CStr(New Date(2020, 1, 1))
+        Ui.Run($"Insert Into notes(fname,sdate,snotes) Values('Rex','{day}','From the backup')")
         For Each name In {"Beach", "Park"}
             ' Each row's picture is its own name's bytes.
-            Ui.Run($"Insert Into album(fname,scaption,spicture,sdate) Values('Rex','{name}',?,'1/1/2020')", Text.Encoding.ASCII.GetBytes(name))
-            Ui.Run($"Insert Into awards(fname,award,spicture,sdate) Values('Rex','{name}',?,'1/1/2020')", Text.Encoding.ASCII.GetBytes(name))
-            Ui.Run($"Insert Into scans(fname,scaption,spicture,extension,sdate) Values('Rex','{name}',?,'.jpg','1/1/2020')", Text.Encoding.ASCII.GetBytes(name))
+            Ui.Run($"Insert Into album(fname,scaption,spicture,sdate) Values('Rex','{name}',?,'{day}')", Text.Encoding.ASCII.GetBytes(name))
+            Ui.Run($"Insert Into awards(fname,award,spicture,sdate) Values('Rex','{name}',?,'{day}')", Text.Encoding.ASCII.GetBytes(name))
+            Ui.Run($"Insert Into scans(fname,scaption,spicture,extension,sdate) Values('Rex','{name}',?,'.jpg','{day}')", Text.Encoding.ASCII.GetBytes(name))
         Next
         Dim backup = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & ".eab")
         File.Copy(Path.Combine(Application.StartupPath, "petRecord.mdb"), backup)
         Ui.Run("Delete from pets where fname='Tom'")
         Ui.Run("Delete from notes")
+        ' A live note of another pet on the backup note's date.
+        Ui.Run($"Insert Into notes(fname,sdate,snotes) Values('Tom','{day}','Live')")
         Ui.Run("Delete from album")
         Ui.Run("Delete from awards")
         Ui.Run("Delete from scans")
@@ -127,11 +131,17 @@ Public Class HomeBoardTests
         Ui.ChosenPath = backup
 
         Ui.Answer = DialogResult.No
-        board.btnRestore.PerformClick()
+        ' The steps the progress form shows while the restore runs, as the UI thread sees them.
+        Dim steps As New List(Of String)
+        Using watch As New Timer With {.Interval = 100, .Enabled = True}
+            AddHandler watch.Tick, Sub() steps.AddRange(Application.OpenForms.OfType(Of FrmRestoreProgress).Select(Function(f) f.lblStat.Text))
+            board.btnRestore.PerformClick()
+        End Using
+        Assert.Contains("Updating Pet Album Database...", steps)
         Assert.Contains("1 pets added to database", Ui.Said)
         Assert.Equal({"Rex", "Tom"}, Cards(board).Select(Function(c) c.Caption).OrderBy(Function(n) n))
         Assert.Equal("Changed", Ui.Sql("Select purchasedfrom from pets where fname='Rex'").Rows(0)(0))
-        Assert.Equal("From the backup", Ui.Sql("Select snotes from notes").Rows(0)(0))
+        Assert.Equal("From the backup", Ui.Sql("Select snotes from notes where fname='Rex'").Rows(0)(0))
         For Each query In {"Select scaption,spicture from album", "Select award,spicture from awards", "Select scaption,spicture from scans"}
             Dim rows = Ui.Sql(query).Rows.Cast(Of DataRow)
             Assert.Equal(2, rows.Count)
@@ -142,6 +152,23 @@ Public Class HomeBoardTests
         board.btnRestore.PerformClick()
         Assert.Contains("2 pets added to database", Ui.Said)
         Assert.Equal("", Ui.Sql("Select purchasedfrom from pets where fname='Rex'").Rows(0)(0))
+        ' A second restore adds no row that the first one brought.
+        For Each table In {"notes", "album", "awards", "scans"}
+            Assert.Equal(2, Ui.Sql("Select * from " & table).Rows.Count)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub RestoreOfAFileThatIsNoDatabaseSaysSo()
+        AddPets("Rex")
+        Dim backup = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & ".eab")
+        File.WriteAllText(backup, "not a database")
+        Dim board = OpenBoard()
+        Ui.ChosenPath = backup
+        Ui.Answer = DialogResult.No
+        board.btnRestore.PerformClick()
+        Assert.Contains("Can't restore database.", Ui.Said)
+        Assert.Equal({"Rex"}, Cards(board).Select(Function(c) c.Caption))
     End Sub
 
     <Fact>

@@ -16,10 +16,8 @@ Public Class OnlineAlbumTests
             picture.Save(data, Imaging.ImageFormat.Jpeg)
             Ui.Run("Insert Into album(fname,scaption,spicture,sdate) Values('Rex','Beach',?,'1/1/2020')", data.ToArray())
         End Using
-        ' Two hours between uploads. The program leaves the file open once read, so it is written only when it differs.
-        Dim interval = Path.Combine(Application.StartupPath, "IntervalSetting.xml")
-        Dim twoHours = "<Data><Month>0</Month><Day>0</Day><Hour>2</Hour><Minute>0</Minute></Data>"
-        If Not File.Exists(interval) OrElse File.ReadAllText(interval) <> twoHours Then File.WriteAllText(interval, twoHours)
+        ' Two hours between uploads, written anew for each test after the last one read it.
+        File.WriteAllText(Path.Combine(Application.StartupPath, "IntervalSetting.xml"), "<Data><Month>0</Month><Day>0</Day><Hour>2</Hour><Minute>0</Minute></Data>")
         Try
             DeleteSetting("prjPetRecord")
         Catch ex As ArgumentException
