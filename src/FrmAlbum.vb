@@ -59,9 +59,10 @@ Public Class FrmAlbum
                                "Save data",
                                MessageBoxButtons.YesNo,
                                MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                ' Runs the full save, including its validation. The form still closes afterwards,
-                ' whatever the save result.
+                ' Runs the full save, including its validation. A save that fails keeps the form
+                ' open.
                 Me.btnSave.PerformClick()
+                If Me.isChange Then Exit Sub
             End If
         End If
         ' Reopens the pet information screen for the same pet before this form closes.

@@ -172,7 +172,7 @@ Partial Class FrmAward
         Me.dtpDate.CalendarDayStyle = CType(5, ComponentFactory.Krypton.Toolkit.ButtonStyle)
         Me.dtpDate.CalendarHeaderStyle = CType(3, ComponentFactory.Krypton.Toolkit.HeaderStyle)
         Me.dtpDate.CalendarTodayDate = New Date(2012, 10, 13, 0, 0, 0, 0)
-        Me.dtpDate.CustomFormat = "dd-MMM-yyyy hh:mm:ss"
+        Me.dtpDate.CustomFormat = "dd-MMM-yyyy HH:mm:ss"
         Me.dtpDate.DropButtonStyle = CType(11, ComponentFactory.Krypton.Toolkit.ButtonStyle)
         Me.dtpDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpDate.InputControlStyle = ComponentFactory.Krypton.Toolkit.InputControlStyle.Standalone

@@ -18,9 +18,10 @@ Public Class FrmAward
     Private Sub BtnCloseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnClose.Click
         If Me.isChange Then
             ' The save runs through the Save button's handler, so its validation and its Add/Edit
-            ' choice apply here too. The form then closes whatever the save outcome.
+            ' choice apply here too. A save that fails keeps the form open.
             If MessageBox.Show("Do you want to save the data?", "Save data", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                 Me.btnSave.PerformClick()
+                If Me.isChange Then Exit Sub
             End If
         End If
         ' The pet's main page opens before this form closes.

@@ -146,7 +146,7 @@ Partial Class FrmExpenditure
         Me.dtpDate.CalendarDayStyle = ComponentFactory.Krypton.Toolkit.ButtonStyle.CalendarDay
         Me.dtpDate.CalendarHeaderStyle = CType(3, ComponentFactory.Krypton.Toolkit.HeaderStyle)
         Me.dtpDate.CalendarTodayDate = New Date(2012, 10, 13, 0, 0, 0, 0)
-        Me.dtpDate.CustomFormat = "dd-MMM-yyyy hh:mm:ss"
+        Me.dtpDate.CustomFormat = "dd-MMM-yyyy HH:mm:ss"
         Me.dtpDate.DropButtonStyle = ComponentFactory.Krypton.Toolkit.ButtonStyle.InputControl
         Me.dtpDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpDate.InputControlStyle = ComponentFactory.Krypton.Toolkit.InputControlStyle.Standalone

@@ -19,12 +19,13 @@ Public Class FrmExpenditure
     End Sub
 
     ''' <summary>
-    ''' Yes runs the normal save path first; the form closes whether or not that save succeeds.
+    ''' Yes runs the normal save path first; a save that fails keeps the form open for a retry.
     ''' </summary>
     Private Sub BtnCloseClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnClose.Click
         If isChange Then
             If MessageBox.Show("Do you want to save the data?", "Save data", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                 btnSave.PerformClick()
+                If isChange Then Exit Sub
             End If
         End If
         Me.Close()
@@ -69,18 +70,19 @@ Public Class FrmExpenditure
             lstExpenditure.Items.Add(Item)
         Next
         lstExpenditure.EndUpdate()
-        ' SUM gives one row. With no entries it is NULL, the parse throws and the label keeps its
-        ' earlier text.
+        ' SUM gives one row. With no entries it is NULL, the parse throws and the label shows 0.
         For Each row As DataRow In Common.GetDataFromDatabase("Select SUM(cost) From expenditures where fname ='" & Replace(petName, "'", "''") & "'", Nothing).Rows
             Try
                 lblExpenditureOwnerCost.Text = Double.Parse(row.Item(0))
             Catch ex As Exception
+                lblExpenditureOwnerCost.Text = "0"
             End Try
         Next
         For Each row As DataRow In Common.GetDataFromDatabase("Select SUM(cost) From expenditures", Nothing).Rows
             Try
                 lblAllExpenditureCost.Text = Double.Parse(row.Item(0))
             Catch ex As Exception
+                lblAllExpenditureCost.Text = "0"
             End Try
         Next
     End Sub
@@ -117,10 +119,11 @@ Public Class FrmExpenditure
             'Save
             If viewStatus = Common.ViewStatus.Add Then
                 Try
+                    ' A comma is read as the decimal separator, as the key filter lets either in.
                     ' Parsed and printed with the invariant culture and the round-trip "R" format,
-                    ' so the SQL literal always uses "." and keeps every digit; "12.5" is written
+                    ' so the SQL literal always uses "." and keeps every digit; "12,5" is written
                     ' as 12.5. Text that does not parse throws and shows the failure message.
-                    Dim costValue As String = Double.Parse(txtCost.Text, System.Globalization.CultureInfo.InvariantCulture).ToString("R", System.Globalization.CultureInfo.InvariantCulture)
+                    Dim costValue As String = Double.Parse(txtCost.Text.Replace(",", "."), System.Globalization.CultureInfo.InvariantCulture).ToString("R", System.Globalization.CultureInfo.InvariantCulture)
                     Common.UpdateDatabase("Insert into expenditures (fname,notes,sdate,expendituretype,cost) values('" & Replace(petName, "'", "''") & "','" & Replace(txtNote.Text, "'", "''") & "','" & DateTime.Parse(dtpDate.Value) & "','" & Replace(cboType.Text, "'", "''") & "'," & costValue & ")", Nothing, Nothing)
                 Catch ex As Exception
                     Dim frmMsg As New FrmMessage
@@ -129,7 +132,7 @@ Public Class FrmExpenditure
                 End Try
             ElseIf viewStatus = Common.ViewStatus.Edit Then
                 Try
-                    Dim costValue As String = Double.Parse(txtCost.Text, System.Globalization.CultureInfo.InvariantCulture).ToString("R", System.Globalization.CultureInfo.InvariantCulture)
+                    Dim costValue As String = Double.Parse(txtCost.Text.Replace(",", "."), System.Globalization.CultureInfo.InvariantCulture).ToString("R", System.Globalization.CultureInfo.InvariantCulture)
                     Common.UpdateDatabase("Update expenditures set notes ='" & Replace(txtNote.Text, "'", "''") & "', cost=" & costValue & ", expendituretype='" & Replace(cboType.Text, "'", "''") & "', sdate='" & DateTime.Parse(dtpDate.Value) & "' where id = " & selectedId, Nothing, Nothing)
                 Catch ex As Exception
                     Dim frmMsg As New FrmMessage
@@ -212,7 +215,7 @@ Public Class FrmExpenditure
 
     Private Sub TxtNoteTextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtNote.TextChanged
         isChange = Not String.IsNullOrEmpty(txtCost.Text.Trim) And Not String.IsNullOrEmpty(cboType.Text.Trim)
-        Common.CapitalizeFirstLetter(txtCost)
+        Common.CapitalizeFirstLetter(txtNote)
     End Sub
 
     Private Sub DtpDateValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dtpDate.ValueChanged

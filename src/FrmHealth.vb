@@ -54,7 +54,9 @@ Public Class FrmHealth
 
             If (confirm = DialogResult.Yes) Then
                 ' Goes through the Save handler, so the same validation and database path apply.
+                ' A save that fails keeps the form open for a retry.
                 btnSave.PerformClick()
+                If isChange Then Exit Sub
             End If
         End If
         Me.Close()

@@ -37,6 +37,12 @@ Public Class FrmMedicals
         Next
     End Sub
 
+    ' Puts a stored value into the report as text, so its characters show as they are and not as
+    ' markup.
+    Private Shared Function Html(ByVal value As Object) As String
+        Return Net.WebUtility.HtmlEncode(Convert.ToString(value))
+    End Function
+
     ' Doubles single quotes so a value can be placed inside a SQL string literal
     Private Shared Function SqlText(ByVal value As String) As String
         ' Nothing is returned unchanged. In the string concatenations it then adds nothing to the
@@ -76,7 +82,7 @@ Public Class FrmMedicals
             ' Backslashes become forward slashes so the local paths work as references inside the
             ' HTML.
             strHtml = strHtml.Replace("{#CSSPath}", Application.StartupPath.Replace("\", "/") & "/css")
-            strHtml = strHtml.Replace("{#PetName}", Me.petName)
+            strHtml = strHtml.Replace("{#PetName}", Html(Me.petName))
 
             strHtml = strHtml.Replace("{#AvatarPath}", tempPicture.Replace("\", "/"))
 
@@ -85,8 +91,8 @@ Public Class FrmMedicals
             strHtml = strHtml.Replace("{#DateofBirth}", DateTime.Parse(dt_Avatar.Rows(0).Item("dateofbirth").ToString).Date.ToString)
             strHtml = strHtml.Replace("{#YearOld}", CalculateAge(dt_Avatar.Rows(0).Item("dateofbirth")))
 
-            strHtml = strHtml.Replace("{#IdealWeight}", dt_medicals.Rows(0).Item("idealweight").ToString)
-            strHtml = strHtml.Replace("{#CurrentWeight}", dt_medicals.Rows(0).Item("currentweight").ToString)
+            strHtml = strHtml.Replace("{#IdealWeight}", Html(dt_medicals.Rows(0).Item("idealweight")))
+            strHtml = strHtml.Replace("{#CurrentWeight}", Html(dt_medicals.Rows(0).Item("currentweight")))
 
 
             'Fill data for vaccinations
@@ -97,8 +103,8 @@ Public Class FrmMedicals
                 ' placeholder. Rows are therefore appended in table order until the placeholder is
                 ' removed at the end.
                 strHtml = strHtml.Replace("{#Vaccinations}", String.Format("<tr{0}> <td>{1}</td> <td>{2}</td> <td>{3}</td> </tr>{4}{{#Vaccinations}}",
-                                                                           IIf(isOk, " class='alt'", ""), row_vaccinations("sdate"),
-                                                                           row_vaccinations("vaccinationfor"), row_vaccinations("productused"), Environment.NewLine))
+                                                                           IIf(isOk, " class='alt'", ""), Html(row_vaccinations("sdate")),
+                                                                           Html(row_vaccinations("vaccinationfor")), Html(row_vaccinations("productused")), Environment.NewLine))
                 ' This flips the row shading. Vaccinations and health issues shade their first
                 ' row, while vet visits and wormings start unshaded.
                 isOk = Not isOk
@@ -108,8 +114,8 @@ Public Class FrmMedicals
             isOk = False
             For Each row_vetvisits In dt_vetvisit.Rows
                 strHtml = strHtml.Replace("{#VetVisits}", String.Format("<tr{0}> <td>{1}</td> <td>{2}</td> <td>{3}</td> <td>{4}</td> </tr>{5}{{#VetVisits}}",
-                                                                        IIf(isOk, " class='alt'", ""), row_vetvisits("sdate"), row_vetvisits("reason"),
-                                                                        row_vetvisits("treatment"), row_vetvisits("medication"), Environment.NewLine))
+                                                                        IIf(isOk, " class='alt'", ""), Html(row_vetvisits("sdate")), Html(row_vetvisits("reason")),
+                                                                        Html(row_vetvisits("treatment")), Html(row_vetvisits("medication")), Environment.NewLine))
                 isOk = Not isOk
             Next
 
@@ -117,8 +123,8 @@ Public Class FrmMedicals
             isOk = True
             For Each row_healthissues In dt_healthissues.Rows
                 strHtml = strHtml.Replace("{#HealthIssues}", String.Format("<tr{0}> <td>{1}</td> <td>{2}</td> <td>{3}</td> <td>{4}</td> </tr>{5}{{#HealthIssues}}",
-                                                                           IIf(isOk, " class='alt'", ""), row_healthissues("sdate"), row_healthissues("problem"),
-                                                                           row_healthissues("saction"), row_healthissues("sresult"), Environment.NewLine))
+                                                                           IIf(isOk, " class='alt'", ""), Html(row_healthissues("sdate")), Html(row_healthissues("problem")),
+                                                                           Html(row_healthissues("saction")), Html(row_healthissues("sresult")), Environment.NewLine))
                 isOk = Not isOk
             Next
 
@@ -128,8 +134,8 @@ Public Class FrmMedicals
             isOk = False
             For Each row_wormings In dt_worming.Rows
                 strHtml = strHtml.Replace("{#Wormings}", String.Format("<tr{0}> <td>{1}</td> <td>{2}</td> <td>{3}</td> </tr>{4}{{#Wormings}}",
-                                                                       IIf(isOk, " class='alt'", ""), row_wormings("sdate"), row_wormings("treatmentfor"),
-                                                                       row_wormings("productused"), Environment.NewLine))
+                                                                       IIf(isOk, " class='alt'", ""), Html(row_wormings("sdate")), Html(row_wormings("treatmentfor")),
+                                                                       Html(row_wormings("productused")), Environment.NewLine))
                 isOk = Not isOk
             Next
 
@@ -143,6 +149,8 @@ Public Class FrmMedicals
 
             Dim Frm As New FrmPrinter
             Frm.ShowForm(folderPath & "\Medical_Report.html")
+            ' The report's picture is needed only while it is shown.
+            IO.File.Delete(tempPicture)
 
         Catch ex As Exception
             Dim myFrm As New FrmMessage
@@ -168,24 +176,24 @@ Public Class FrmMedicals
         Dim totalMonths As Integer
 
         Dim daysInMonths(12) As Integer
-        ' February is stored as MISSING_DAY and is replaced below by 28 or 29, based on the birth
-        ' year.
+        ' February is stored as MISSING_DAY and is replaced below by 28 or 29, based on the year of
+        ' the month before today.
         daysInMonths = New Integer() {31, MISSING_DAY, 31, 30, 31, 30, 31, 31, 30, 31, 30, 31}
 
         carry = NOT_SET
 
         'Calculates days until birthday
         If birthDate.Day > Now.Day Then
-            ' The day is borrowed using the length of the birth month, not the month before today.
-            ' For a birth on 2020-03-15 and a today of 2024-01-10, carry = 31 and days = 10 + 31 -
-            ' 15 = 26.
-            carry = daysInMonths(birthDate.Month - 1)
+            ' The day is borrowed using the length of the month before today. For a birth on
+            ' 2020-03-15 and a today of 2024-01-10, carry = 31 (December) and days = 10 + 31 - 15 =
+            ' 26.
+            carry = daysInMonths(Now.AddMonths(-1).Month - 1)
         End If
 
         'Checks if the days of February are missing
         If carry = MISSING_DAY Then
 
-            If DateTime.IsLeapYear(birthDate.Year) Then
+            If DateTime.IsLeapYear(Now.AddMonths(-1).Year) Then
                 carry = 29
             Else
                 carry = 28
@@ -292,8 +300,9 @@ Public Class FrmMedicals
             If MessageBox.Show("Do you want to save the data?", "Save data", MessageBoxButtons.YesNo, MessageBoxIcon.Question) =
                 Windows.Forms.DialogResult.Yes Then
                 ' PerformClick runs the save handler before this form moves on. Any error message
-                ' appears first, and navigation continues anyway.
+                ' appears first, and a save that fails keeps this form open.
                 btnSave.PerformClick()
+                If isChange Then Exit Sub
             End If
         End If
 

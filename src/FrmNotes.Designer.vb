@@ -128,7 +128,7 @@ Partial Class FrmNotes
         Me.dtpNoteDate.CalendarDayStyle = ComponentFactory.Krypton.Toolkit.ButtonStyle.CalendarDay
         Me.dtpNoteDate.CalendarHeaderStyle = ComponentFactory.Krypton.Toolkit.HeaderStyle.Calendar
         Me.dtpNoteDate.CalendarTodayDate = New Date(2012, 10, 13, 0, 0, 0, 0)
-        Me.dtpNoteDate.CustomFormat = "dd-MMM-yyyy hh:mm:ss"
+        Me.dtpNoteDate.CustomFormat = "dd-MMM-yyyy HH:mm:ss"
         Me.dtpNoteDate.DropButtonStyle = ComponentFactory.Krypton.Toolkit.ButtonStyle.InputControl
         Me.dtpNoteDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpNoteDate.InputControlStyle = ComponentFactory.Krypton.Toolkit.InputControlStyle.Standalone

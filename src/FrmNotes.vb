@@ -23,9 +23,9 @@ Public Class FrmNotes
     Private Sub BtnCloseClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
         If isChange Then
             If MessageBox.Show("Do you want to save the data?", "Save data", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                ' The form closes and the pet information screen opens whether or not this save
-                ' succeeds.
+                ' A save that fails keeps the form open, so the note can be saved again.
                 btnSave.PerformClick()
+                If isChange Then Exit Sub
             End If
         End If
         Dim frm As New FrmPetInformation(petName)
@@ -110,8 +110,7 @@ Public Class FrmNotes
             End Try
         Else
             Try
-                ' Edit mode writes only the note text; a changed date is not stored.
-                UpdateDatabase("Update notes SET snotes='" & Replace(txtNoteText.Text, "'", "''") & "' WHERE id=" & selectedId, Nothing, Nothing)
+                UpdateDatabase("Update notes SET snotes='" & Replace(txtNoteText.Text, "'", "''") & "', sdate='" & DateTime.Parse(dtpNoteDate.Value) & "' WHERE id=" & selectedId, Nothing, Nothing)
             Catch ex As Exception
                 Dim frm As FrmMessage = New FrmMessage
                 frm.ShowForm("Error", "Action Failed. Please try again later.", MessageType.Err, 3)

@@ -106,6 +106,8 @@ Public Class FrmPetInformation
                 Next
             End If
         Next
+        ' The stored pet now fills the form, so nothing is pending.
+        isChange = False
     End Sub
 
     Private Sub BtnRefreshClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnRefresh.Click
@@ -132,6 +134,16 @@ Public Class FrmPetInformation
         End If
 
         If IsEdit Then
+            ' A rename is refused when another pet already has the new name.
+            Dim taken As New OleDb.OleDbCommand With {.CommandText = "SELECT COUNT(*) FROM pets WHERE fname=?", .Connection = GetDefaultConnection()}
+            taken.Parameters.AddWithValue("@fname", txtPetName.Text.Trim)
+            taken.Connection.Open()
+            Dim count As Long = CLng(taken.ExecuteScalar())
+            taken.Connection.Close()
+            If txtPetName.Text.Trim <> PetName AndAlso count > 0 Then
+                Call New FrmMessage().ShowForm("Error", "The pet name you specified already exist, please type another one.", MessageType.Err, 3)
+                Exit Sub
+            End If
             Try
                 ' WHERE uses PetName, the name the form was opened or last saved with, so a rename
                 ' finds the row by its old name.
@@ -188,10 +200,11 @@ Public Class FrmPetInformation
     End Sub
 
     Private Sub BtnCloseClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnHome.Click
-        ' Home opens a new main form and closes this one whatever the answer.
+        ' Home opens a new main form and closes this one, unless a save that was asked for fails.
         If isChange Then
             If MessageBox.Show("Do you want to save the data?", "Save data", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                 btnSave.PerformClick()
+                If isChange Then Exit Sub
             End If
         End If
 
@@ -235,7 +248,7 @@ Public Class FrmPetInformation
     ''' </summary>
     Private Sub txtPetName_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtPetName.KeyPress
         If (Char.IsLetter(e.KeyChar) = False) And
-            (e.KeyChar <> CChar(ChrW(Keys.Delete))) And
+            (e.KeyChar <> ChrW(127)) And
             (e.KeyChar <> CChar(ChrW(Keys.Back))) And
             (e.KeyChar <> CChar(" "c)) Then
             e.Handled = True
@@ -247,7 +260,7 @@ Public Class FrmPetInformation
     ''' </summary>
     Private Sub txtPetPurchaseFrom_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtPetPurchaseFrom.KeyPress
         If (Char.IsLetter(e.KeyChar) = False) And
-            (e.KeyChar <> CChar(ChrW(Keys.Delete))) And
+            (e.KeyChar <> ChrW(127)) And
             (e.KeyChar <> CChar(ChrW(Keys.Back))) And
             (e.KeyChar <> CChar(" "c)) And
             (Char.IsDigit(e.KeyChar) = False) Then

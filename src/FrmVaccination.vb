@@ -15,6 +15,7 @@ Public Class FrmVaccination
         If isChange Then
             If MessageBox.Show("Do you want to save the data?", "Save data", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                 btnSave.PerformClick()
+                If isChange Then Exit Sub
             End If
         End If
         Me.Close()

@@ -23,7 +23,9 @@ Public Class FrmVetVisits
 
             If (MessageBox.Show("Do you want to save the data?", "Save data", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes) Then
                 ' Goes through the Save handler so the same validation and database path apply.
+                ' A save that fails keeps the form open for a retry.
                 btnSave.PerformClick()
+                If isChange Then Exit Sub
                 Me.Close()
 
             Else

@@ -20,6 +20,7 @@ Public Class FrmWorming
         If Me.isChange Then
             If MessageBox.Show("Do you want to save the data?", "Save data", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                 Me.btnSave.PerformClick()
+                If Me.isChange Then Exit Sub
             End If
         End If
         Me.Close()

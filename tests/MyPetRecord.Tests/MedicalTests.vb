@@ -45,6 +45,9 @@ Public Class MedicalTests
         Dim names = fields.Split(","c)
         Dim stored As New List(Of String)
         Ui.OnDialog = Sub(page)
+                          Dim picker = Ui.Find(Of DateTimePicker)(page, "dtpDate")
+                          picker.Value = New Date(2020, 1, 2, 15, 0, 0)
+                          stored.Add(picker.Text)
                           Dim boxes = names.Select(Function(n) Ui.Find(Of TextBox)(page, n)).ToList()
                           For Each empty In boxes
                               For Each box In boxes
@@ -71,7 +74,7 @@ Public Class MedicalTests
         Ui.Find(Of Button)(OpenMedicals(), button).PerformClick()
         Assert.Null(Ui.Fault)
         Assert.Equal(refusals.Split("|"c).Concat({"Save data successfully", "Save data successfully"}), Ui.Said.Take(names.Length + 2))
-        Assert.Equal({"Second", "0"}, stored)
+        Assert.Equal({"02-Jan-2020 15:00:00", "Second", "0"}, stored)
     End Sub
 
     <Fact>

@@ -21,7 +21,8 @@ Public Class NotesTests
         notes.btnSave.PerformClick()
         Assert.Equal("Note is empty.", Ui.Said.Last())
 
-        notes.dtpNoteDate.Value = New Date(2020, 1, 2)
+        notes.dtpNoteDate.Value = New Date(2020, 1, 2, 15, 0, 0)
+        Assert.Equal("02-Jan-2020 15:00:00", notes.dtpNoteDate.Text)
         notes.txtNoteText.Text = "Walked"
         notes.btnSave.PerformClick()
         Assert.Equal("Save data successfully", Ui.Said.Last())
@@ -34,7 +35,7 @@ Public Class NotesTests
         notes.btnSave.PerformClick()
         Dim row = Ui.Sql("Select * from notes").Rows.Cast(Of DataRow).Single()
         Assert.Equal("Walked far", row("snotes"))
-        Assert.Equal(New Date(2020, 1, 2), Date.Parse(row("sdate")).Date)
+        Assert.Equal(New Date(2021, 5, 6), Date.Parse(row("sdate")).Date)
 
         Edit(notes.lstNotes, 0)
         notes.btnDelete.PerformClick()
@@ -66,7 +67,7 @@ Public Class NotesTests
                           shown.cboType.Text = "Food"
                           shown.txtCost.Text = ""
                           shown.btnSave.PerformClick()
-                          shown.txtCost.Text = "12.5"
+                          shown.txtCost.Text = "12,5"
                           shown.btnSave.PerformClick()
                           shown.cboType.Text = "Toys"
                           shown.txtCost.Text = "7"
@@ -74,7 +75,7 @@ Public Class NotesTests
                           shown.btnSave.PerformClick()
                           totals.Add(shown.lblExpenditureOwnerCost.Text & "/" & shown.lblAllExpenditureCost.Text)
                           Edit(shown.lstExpenditure, 1)
-                          shown.txtCost.Text = "8"
+                          shown.txtCost.Text = "8,5"
                           shown.btnSave.PerformClick()
                           totals.Add(shown.lblExpenditureOwnerCost.Text & "/" & shown.lblAllExpenditureCost.Text)
                           Edit(shown.lstExpenditure, 0)
@@ -86,7 +87,7 @@ Public Class NotesTests
         Assert.Null(Ui.Fault)
         Assert.Equal("Rex", shown.petName)
         Assert.Equal({"Expenditure Type is empty.", "Cost is empty.", "Save data successfully", "Save data successfully", "Save data successfully"}, Ui.Said.Take(5))
-        Assert.Equal({"19.5/119.5", "20.5/120.5", "8/108"}, totals)
+        Assert.Equal({"19.5/119.5", "21/121", "8.5/108.5"}, totals)
         Dim row = Ui.Sql("Select * from expenditures where fname='Rex'").Rows.Cast(Of DataRow).Single()
         Assert.Equal({"Toys", "Ball"}, {row("expendituretype"), row("notes")})
     End Sub

@@ -54,6 +54,11 @@ Public Class PetPageTests
         Assert.Equal(New Date(2019, 3, 4), page.dtpPetBirthday.Value.Date)
         Assert.Equal({"Default Picture", "Beach"}, page.cboAvatar.Items.Cast(Of String))
 
+        Ui.Run("Insert Into pets(fname,dateofbirth,pettype,petbreed,purchasedate) Values('Tom','3/4/2019','Dog','Beagle','5/6/2019')")
+        page.txtPetName.Text = "Tom"
+        page.btnSave.PerformClick()
+        Assert.Equal("The pet name you specified already exist, please type another one.", Ui.Said.Last())
+        Ui.Run("Delete from pets where fname='Tom'")
         page.txtPetName.Text = "Rexy"
         page.cboPedigree.Text = "No"
         page.cboAvatar.SelectedIndex = 1
