@@ -118,6 +118,8 @@ Public Class FrmAlbum
         dtpDate.Value = Now
         txtNoteText.Text = ""
         txtCaption.Text = ""
+        ' The picture is released unless the avatar now shows it.
+        If picAlbum.Image IsNot picAvatar.Image Then picAlbum.Image?.Dispose()
         picAlbum.Image = Nothing
         lblImage.Visible = True
         chkAvatar.Checked = False
@@ -194,9 +196,8 @@ Public Class FrmAlbum
                                    "Where fname=@fname",
                                    Nothing,
                                    avatarCmd)
-                    ' filePath is set only by BrowsePicture, so the avatar is read from the
-                    ' browsed file on disk.
-                    picAvatar.Image = Image.FromFile(filePath)
+                    ' The avatar is the picture as shown, rotated or not, as in Edit mode.
+                    picAvatar.Image = Me.picAlbum.Image
 
                 Catch ex As Exception
                     Call New FrmMessage().ShowForm("Add New Album",
@@ -409,7 +410,9 @@ Public Class FrmAlbum
 
         If OFD.ShowDialog = Windows.Forms.DialogResult.OK Then
             filePath = OFD.FileName
-            ' Image.FromFile keeps the chosen file locked until the image is disposed.
+            ' Image.FromFile keeps the chosen file locked until the image is disposed, so the picture
+            ' it replaces is disposed first.
+            Me.picAlbum.Image?.Dispose()
             Me.picAlbum.Image = Image.FromFile(filePath)
             ' A new picture counts as unsaved only once a caption exists.
             isChange = Not String.IsNullOrEmpty(txtCaption.Text.Trim)

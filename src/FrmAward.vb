@@ -171,9 +171,9 @@ Public Class FrmAward
         Dim frmImages As New FrmImageSlider
         ' RandomNumber reads objRandom, so it must be assigned first.
         objRandom = New Random()
-        ' Each viewing writes to a new folder under ApplicationData. Random.Next excludes the
-        ' upper bound, so the suffix is 0 to 999999998.
-        Dim folderPath = System.Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\temp_" & RandomNumber(0, 999999999)
+        ' Each viewing writes to a new folder under ApplicationData\deleteonstartup, which the next
+        ' start empties. Random.Next excludes the upper bound, so the suffix is 0 to 999999998.
+        Dim folderPath = System.Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\deleteonstartup\temp_" & RandomNumber(0, 999999999)
         Try
             System.IO.Directory.CreateDirectory(folderPath)
         Catch ex As Exception
@@ -218,6 +218,8 @@ Public Class FrmAward
         Me.dtpDate.Value = Date.Parse(selectedItem.SubItems(2).Text)
         Me.txtPrize.Text = selectedItem.SubItems(3).Text
         Me.selectedId = Long.Parse(selectedItem.Tag.ToString())
+        ' A picture browsed before belongs to no stored award, so this one keeps its own.
+        Me.filePath = ""
         selectedItem.BackColor = Color.GreenYellow
         Me.txtAward.Focus()
 
@@ -252,6 +254,8 @@ Public Class FrmAward
         openFile.Filter = "All Support Files(*.png,*.jpg,*.jpeg,*.tif)|*.png;*.jpg;*.jpeg;*.tif;"
         If openFile.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             Me.filePath = openFile.FileName
+            ' The picture it replaces is released, and with it the file it came from.
+            Me.picAward.Image?.Dispose()
             Me.picAward.Image = Image.FromFile(Me.filePath)
             ' The same rule as the change handlers applies: something only counts as unsaved while
             ' the award text is non-empty, because Save rejects an empty award.

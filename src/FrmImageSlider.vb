@@ -24,6 +24,9 @@ Public Class FrmImageSlider
         ' Assigning to the WithEvents field moves the Handles clauses onto the new worker, so its
         ' DoWork still runs; a fresh worker is never busy.
         BackgroundWorker1 = New Global.System.ComponentModel.BackgroundWorker
+        ' The window handle is made here, on the UI thread, so the worker always hands the folder
+        ' over through BeginInvoke.
+        CreateHandle()
         If (BackgroundWorker1.IsBusy <> True) Then
             ' Start the asynchronous operation.
             BackgroundWorker1.RunWorkerAsync()

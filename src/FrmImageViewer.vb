@@ -2,8 +2,8 @@ Public Class FrmImageViewer
     Private _filePath As String
 
     ''' <summary>
-    ''' Image.FromFile keeps the file open while the image is shown; a missing path throws before
-    ''' the dialog opens.
+    ''' Image.FromFile keeps the file open while the image is shown, and it is released when the
+    ''' dialog closes; a missing path throws before the dialog opens.
     ''' </summary>
     Public Sub ShowForm(ByVal filePath As String, ByVal isValidTime As Boolean)
         _filePath = filePath
@@ -14,6 +14,7 @@ Public Class FrmImageViewer
             picAlbum.ContextMenuStrip = ContextMenuStrip1
         End If
         ShowDialog()
+        picAlbum.Image.Dispose()
     End Sub
 
     Private Sub btnSendToTelronex_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSendToTelronex.Click

@@ -61,6 +61,7 @@ Public Class FrmScans
         dtpDate.Value = Now.Date
         txtNoteText.Text = ""
         txtCaption.Text = ""
+        picScan.Image?.Dispose()
         picScan.Image = Nothing
         lblImage.Visible = True
         ' Empty filePath marks "no new file chosen"; the Edit branch of save relies on it.
@@ -161,7 +162,8 @@ Public Class FrmScans
         ' RandomNumber needs objRandom, so it is created before the folder name is built.
         objRandom = New Random()
         ' Next excludes its upper bound, so the suffix ranges from 0 to 999999998.
-        Dim tempFolder As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) + "\temp_" + CStr(RandomNumber(0, 999999999))
+        ' The folder is under deleteonstartup, which the next start empties.
+        Dim tempFolder As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) + "\deleteonstartup\temp_" + CStr(RandomNumber(0, 999999999))
         Try
             Directory.CreateDirectory(tempFolder)
         Catch ex As Exception
@@ -183,6 +185,7 @@ Public Class FrmScans
         End Try
         ' The gallery opens only after every file was written; any failure shows an error instead.
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
     Private Function RandomNumber(ByVal min As Integer, ByVal max As Integer) As Integer
         Return objRandom.Next(min, max)
@@ -249,6 +252,8 @@ Public Class FrmScans
         openDialog.Filter = "All Support Files(*.png,*.jpg,*.jpeg,*.tif,*.pdf)|*.png;*.jpg;*.jpeg;*.tif;*.pdf;"
         If openDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
             filePath = openDialog.FileName
+            ' The picture it replaces is released, and with it the file it came from.
+            picScan.Image?.Dispose()
             If Path.GetExtension(filePath).Replace(".", "").ToLower = "pdf" Then
                 picScan.Image = My.Resources.Npreview
             Else

@@ -100,15 +100,19 @@ Public MustInherit Class OnlinePicsUpload
         Dim xNow = Now
         tempTime = DateAdd(DateInterval.Minute, TimeIntervalInMins, xNow)
         difference = DateDiff(DateInterval.Month, xNow, tempTime)
+        If DateAdd(DateInterval.Month, difference, xNow) > tempTime Then difference -= 1
         xTime.Add(CInt(Weigh(difference)))
         tempTime = DateAdd(DateInterval.Month, -difference, tempTime)
         difference = DateDiff(DateInterval.Day, xNow, tempTime)
+        If DateAdd(DateInterval.Day, difference, xNow) > tempTime Then difference -= 1
         xTime.Add(CInt(Weigh(difference)))
         tempTime = DateAdd(DateInterval.Day, -difference, tempTime)
         difference = DateDiff(DateInterval.Hour, xNow, tempTime)
+        If DateAdd(DateInterval.Hour, difference, xNow) > tempTime Then difference -= 1
         xTime.Add(CInt(Weigh(difference)))
         tempTime = DateAdd(DateInterval.Hour, -difference, tempTime)
         difference = DateDiff(DateInterval.Minute, xNow, tempTime)
+        If DateAdd(DateInterval.Minute, difference, xNow) > tempTime Then difference -= 1
         xTime.Add(CInt(Weigh(difference)))
         tempTime = DateAdd(DateInterval.Minute, -difference, tempTime)
         Return xTime
@@ -127,8 +131,9 @@ Public MustInherit Class OnlinePicsUpload
 
     End Function
     ''' <summary>
-    ''' Works from the due time, not xMins. Non-positive parts are left out, so once the time is due
-    ''' the result is Nothing.
+    ''' Works from the due time, not xMins. Each part counts whole months, days, hours or minutes,
+    ''' and the parts are set apart by spaces. Non-positive parts are left out, so once the time is
+    ''' due the result is Nothing.
     ''' </summary>
     Private Function ConvertMinsToLongText(ByVal xMins As Long) As String
         Dim tempTime As Date
@@ -137,20 +142,24 @@ Public MustInherit Class OnlinePicsUpload
         Dim xNow = Now
         tempTime = DateAdd(DateInterval.Minute, TimeIntervalInMins, DateTimeOfLastUpload)
         difference = DateDiff(DateInterval.Month, xNow, tempTime)
+        If DateAdd(DateInterval.Month, difference, xNow) > tempTime Then difference -= 1
         xResult += Weigh(difference, "Month")
         tempTime = DateAdd(DateInterval.Month, -difference, tempTime)
         difference = DateDiff(DateInterval.Day, xNow, tempTime)
+        If DateAdd(DateInterval.Day, difference, xNow) > tempTime Then difference -= 1
         xResult += Weigh(difference, "Day")
         tempTime = DateAdd(DateInterval.Day, -difference, tempTime)
         difference = DateDiff(DateInterval.Hour, xNow, tempTime)
+        If DateAdd(DateInterval.Hour, difference, xNow) > tempTime Then difference -= 1
         xResult += Weigh(difference, "Hour")
         tempTime = DateAdd(DateInterval.Hour, -difference, tempTime)
         difference = DateDiff(DateInterval.Minute, xNow, tempTime)
+        If DateAdd(DateInterval.Minute, difference, xNow) > tempTime Then difference -= 1
         xResult += Weigh(difference, "Minute")
         tempTime = DateAdd(DateInterval.Minute, -difference, tempTime)
 
 
-        Return xResult
+        Return xResult?.TrimEnd()
     End Function
     Private Function Pluralize(ByVal xVal As Long, ByVal xWord As String) As String
         Return If(xVal > 1, String.Format("{0}s", xWord), xWord)
@@ -161,7 +170,7 @@ Public MustInherit Class OnlinePicsUpload
     ''' </summary>
     Private Function Weigh(ByRef xVal As Long, ByVal xWord As String) As String
         If xVal > 0 Then
-            Return String.Format("{0} {1}", xVal, Pluralize(xVal, xWord))
+            Return String.Format("{0} {1} ", xVal, Pluralize(xVal, xWord))
         Else
             xVal = 0
             Return Nothing

@@ -156,6 +156,8 @@ Public Class frmAlbumOnlineUpload
 
     Private Sub txtPictureLocation_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPictureLocation.TextChanged
         Dim img As Image = Image.FromFile(txtPictureLocation.Text)
+        ' The preview it replaces is released, and with it the file it came from.
+        picUploadPreview.Image?.Dispose()
         picUploadPreview.Image = img
     End Sub
 
@@ -205,6 +207,8 @@ Public Class frmAlbumOnlineUpload
                 MsgBox("Check your Internet Connection. Otherwise, Contact Telronex: support@petrecord.example", MsgBoxStyle.Exclamation, "Upload Failed!")
                 picLoading.Visible = False
             End If
+        Else
+            picLoading.Visible = False
         End If
 
 FinishUpload:

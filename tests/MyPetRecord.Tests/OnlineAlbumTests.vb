@@ -83,7 +83,12 @@ Public Class OnlineAlbumTests
         Assert.Equal(False, after(0))
         Assert.Equal(True, after(1))
         Assert.Equal(CInt(New FileInfo(sent).Length), after(2))
-        Assert.Equal("1 Hour59 Minutes", after(3))
+        Assert.Equal("1 Hour 59 Minutes", after(3))
+        ' Due at the start of next month, less than a whole month after the upload.
+        Dim due = New Date(Now.Year, Now.Month, 1).AddMonths(1)
+        SaveSetting("prjPetRecord", "OnlinePicsUpload", "TimeIntervalInMins", CStr(CLng((due - CDate(GetSetting("prjPetRecord", "OnlinePicsUpload", "DateTimeOfLastUpload"))).TotalMinutes)))
+        Dim timeLeft = New OnlinePicsUploadingEx().TimeLeftTillNextUpdate
+        Assert.False(timeLeft.Contains("Month"), timeLeft)
     End Sub
 
     <Fact>

@@ -45,7 +45,7 @@ Public Class PictureTests
         album.btnSave.PerformClick()
         Assert.Equal("Save data successfully", Ui.Said.Last())
         Assert.Equal("Beach", Ui.Sql("Select defaultcaption from pets").Rows(0)(0))
-        Assert.Equal(New Size(8, 4), album.picAvatar.Image.Size)
+        Assert.Equal(New Size(4, 8), album.picAvatar.Image.Size)
 
         Edit(album.lstAlbum, 0)
         Assert.True(album.chkAvatar.Checked)
@@ -89,11 +89,16 @@ Public Class PictureTests
         Assert.IsType(Of DBNull)(Ui.Sql("Select spicture from awards where award='Best in show'").Rows(0)(0))
         Assert.IsType(Of Byte())(Ui.Sql("Select spicture from awards where award='Agility'").Rows(0)(0))
 
+        ' A picture browsed before another award is opened stays out of that award.
+        Ui.ChosenPath = PictureFile(7, 7)
+        Ui.Raise(awards.lblImage, "OnClick")
         Edit(awards.lstAward, 1)
         Assert.Equal(6, awards.picAward.Image.Width)
         awards.txtPrize.Text = "Medal"
         awards.btnSave.PerformClick()
-        Assert.Equal("Medal", Ui.Sql("Select prize from awards where award='Agility'").Rows(0)(0))
+        Dim agility = Ui.Sql("Select prize,spicture from awards where award='Agility'").Rows(0)
+        Assert.Equal("Medal", agility(0))
+        Assert.Equal(6, Image.FromStream(New MemoryStream(DirectCast(agility(1), Byte()))).Width)
 
         Edit(awards.lstAward, 0)
         awards.btnDelete.PerformClick()
