@@ -117,9 +117,9 @@ Public Class FrmRestoreProgress
             Next
             For Each row As DataRow In Common.GetAllDataFromTable("awards", sCon).Rows
                 If Not sBreed.Contains(row("fname") & "|" & row("award") & "|" & row("sdate")) Then
-                Dim awardCmd As New OleDbCommand
-                awardCmd.Parameters.AddWithValue("@spicture", row("spicture"))
-                Common.ExcuteManyQuery(New List(Of String) From {"Insert Into awards(fname,award,spicture,prize,sdate) Values('" & SqlText(row("fname")) & "','" & SqlText(row("award")) & "'," & "@spicture,'" & SqlText(row("prize")) & "','" & DateTime.Parse(row("sdate")) & "')"}, Nothing, awardCmd)
+                    Dim awardCmd As New OleDbCommand
+                    awardCmd.Parameters.AddWithValue("@spicture", row("spicture"))
+                    Common.ExcuteManyQuery(New List(Of String) From {"Insert Into awards(fname,award,spicture,prize,sdate) Values('" & SqlText(row("fname")) & "','" & SqlText(row("award")) & "'," & "@spicture,'" & SqlText(row("prize")) & "','" & DateTime.Parse(row("sdate")) & "')"}, Nothing, awardCmd)
                 End If
             Next
 
@@ -210,10 +210,10 @@ Public Class FrmRestoreProgress
             Next
             For Each row As DataRow In Common.GetAllDataFromTable("scans", sCon).Rows
                 If Not sBreed.Contains(row("fname") & "|" & row("scaption") & "|" & row("sdate")) Then
-                Dim scanCmd As New OleDbCommand
-                scanCmd.Parameters.AddWithValue("@spicture", row("spicture"))
-                Common.ExcuteManyQuery(New List(Of String) From {"Insert Into scans(fname,scaption,sDescription,spicture,extension,sdate) Values('" & SqlText(row("fname")) & "','" & _
-                           SqlText(row("scaption")) & "','" & SqlText(row("sDescription")) & "'," & "@spicture,'" & SqlText(row("extension")) & "','" & DateTime.Parse(row("sdate")) & "')"}, Nothing, scanCmd)
+                    Dim scanCmd As New OleDbCommand
+                    scanCmd.Parameters.AddWithValue("@spicture", row("spicture"))
+                    Common.ExcuteManyQuery(New List(Of String) From {"Insert Into scans(fname,scaption,sDescription,spicture,extension,sdate) Values('" & SqlText(row("fname")) & "','" & _
+                               SqlText(row("scaption")) & "','" & SqlText(row("sDescription")) & "'," & "@spicture,'" & SqlText(row("extension")) & "','" & DateTime.Parse(row("sdate")) & "')"}, Nothing, scanCmd)
                 End If
             Next
 
