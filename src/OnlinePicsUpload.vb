@@ -99,20 +99,16 @@ Public MustInherit Class OnlinePicsUpload
         Dim difference As Long = 0
         Dim xNow = Now
         tempTime = DateAdd(DateInterval.Minute, TimeIntervalInMins, xNow)
-        difference = DateDiff(DateInterval.Month, xNow, tempTime)
-        If DateAdd(DateInterval.Month, difference, xNow) > tempTime Then difference -= 1
+        difference = WholeDiff(DateInterval.Month, xNow, tempTime)
         xTime.Add(CInt(Weigh(difference)))
         tempTime = DateAdd(DateInterval.Month, -difference, tempTime)
-        difference = DateDiff(DateInterval.Day, xNow, tempTime)
-        If DateAdd(DateInterval.Day, difference, xNow) > tempTime Then difference -= 1
+        difference = WholeDiff(DateInterval.Day, xNow, tempTime)
         xTime.Add(CInt(Weigh(difference)))
         tempTime = DateAdd(DateInterval.Day, -difference, tempTime)
-        difference = DateDiff(DateInterval.Hour, xNow, tempTime)
-        If DateAdd(DateInterval.Hour, difference, xNow) > tempTime Then difference -= 1
+        difference = WholeDiff(DateInterval.Hour, xNow, tempTime)
         xTime.Add(CInt(Weigh(difference)))
         tempTime = DateAdd(DateInterval.Hour, -difference, tempTime)
-        difference = DateDiff(DateInterval.Minute, xNow, tempTime)
-        If DateAdd(DateInterval.Minute, difference, xNow) > tempTime Then difference -= 1
+        difference = WholeDiff(DateInterval.Minute, xNow, tempTime)
         xTime.Add(CInt(Weigh(difference)))
         tempTime = DateAdd(DateInterval.Minute, -difference, tempTime)
         Return xTime
@@ -141,25 +137,29 @@ Public MustInherit Class OnlinePicsUpload
         Dim difference As Long = 0
         Dim xNow = Now
         tempTime = DateAdd(DateInterval.Minute, TimeIntervalInMins, DateTimeOfLastUpload)
-        difference = DateDiff(DateInterval.Month, xNow, tempTime)
-        If DateAdd(DateInterval.Month, difference, xNow) > tempTime Then difference -= 1
+        difference = WholeDiff(DateInterval.Month, xNow, tempTime)
         xResult += Weigh(difference, "Month")
         tempTime = DateAdd(DateInterval.Month, -difference, tempTime)
-        difference = DateDiff(DateInterval.Day, xNow, tempTime)
-        If DateAdd(DateInterval.Day, difference, xNow) > tempTime Then difference -= 1
+        difference = WholeDiff(DateInterval.Day, xNow, tempTime)
         xResult += Weigh(difference, "Day")
         tempTime = DateAdd(DateInterval.Day, -difference, tempTime)
-        difference = DateDiff(DateInterval.Hour, xNow, tempTime)
-        If DateAdd(DateInterval.Hour, difference, xNow) > tempTime Then difference -= 1
+        difference = WholeDiff(DateInterval.Hour, xNow, tempTime)
         xResult += Weigh(difference, "Hour")
         tempTime = DateAdd(DateInterval.Hour, -difference, tempTime)
-        difference = DateDiff(DateInterval.Minute, xNow, tempTime)
-        If DateAdd(DateInterval.Minute, difference, xNow) > tempTime Then difference -= 1
+        difference = WholeDiff(DateInterval.Minute, xNow, tempTime)
         xResult += Weigh(difference, "Minute")
         tempTime = DateAdd(DateInterval.Minute, -difference, tempTime)
 
 
         Return xResult?.TrimEnd()
+    End Function
+    ''' <summary>
+    ''' The whole months, days, hours or minutes from one time to a later one. DateDiff counts the
+    ''' boundaries crossed, so a part not yet complete is taken off.
+    ''' </summary>
+    Private Function WholeDiff(ByVal interval As DateInterval, ByVal fromTime As Date, ByVal toTime As Date) As Long
+        Dim difference As Long = DateDiff(interval, fromTime, toTime)
+        Return If(DateAdd(interval, difference, fromTime) > toTime, difference - 1, difference)
     End Function
     Private Function Pluralize(ByVal xVal As Long, ByVal xWord As String) As String
         Return If(xVal > 1, String.Format("{0}s", xWord), xWord)
