@@ -398,7 +398,7 @@ Public Class FrmAlbum
         isChange = False
     End Sub
 
-    Private Sub PicScanClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblImage.Click, picAlbum.Click
+    Private Sub PicAlbumClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblImage.Click, picAlbum.Click
         ' The menu opens on a plain left click at the cursor, not only on right click.
         ContextMenuStripPicOptions.Show(Control.MousePosition)
     End Sub

@@ -67,7 +67,7 @@ Public Class FrmHealth
     ''' </summary>
     ''' <param name="sender">The source of the event.</param>
     ''' <param name="e">The <see cref="System.EventArgs"/> instance containing the event data.</param>
-    Private Sub FrmVaccinationLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmHealthLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         picAvatar.Image = petImage
         Me.Text = petName & "'s Health Issues"
         lblTitle.Text = petName & "'s Health Issues"

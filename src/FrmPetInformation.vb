@@ -199,7 +199,7 @@ Public Class FrmPetInformation
         Call New FrmMessage().ShowForm("Success", CStr(IIf(wasEdit, "Update data successfully", "Inser new pet's information successfully")), MessageType.Information, 3)
     End Sub
 
-    Private Sub BtnCloseClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnHome.Click
+    Private Sub BtnHomeClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnHome.Click
         ' Home opens a new main form and closes this one, unless a save that was asked for fails.
         If isChange Then
             If MessageBox.Show("Do you want to save the data?", "Save data", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then

@@ -24,7 +24,7 @@ Public Class FrmScans
         Me.Close()
     End Sub
 
-    Private Sub FrmNotesLoad(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub FrmScansLoad(sender As Object, e As EventArgs) Handles Me.Load
         picAvatar.Image = petImage
         Me.Text = petName + "'s Scans"
         dtpDate.CalendarTodayDate = Now.Date

@@ -50,7 +50,7 @@ Public Class FrmVetVisits
 #End Region
 
 
-    Private Sub FrmVaccinationLoad(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+    Private Sub FrmVetVisitsLoad(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
         Me.picAvatar.Image = petImage
         Me.Text = Me.petName + "'s Visitations"
         Me.lblTitle.Text = Me.petName + "'s Visitations"

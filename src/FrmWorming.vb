@@ -26,7 +26,7 @@ Public Class FrmWorming
         Me.Close()
     End Sub
 
-    Private Sub FrmVaccinationLoad(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+    Private Sub FrmWormingLoad(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         Me.picAvatar.Image = petImage
         Me.Text = petName + "'s Worming"
         Me.lblTitle.Text = petName + "'s Worming"
