@@ -340,8 +340,8 @@ ExtractStringFromHtml_Error:
         command.CommandType = CommandType.Text
         con.Open()
         Dim i As Long
-        For Each _query As String In lstQuery
-            command.CommandText = _query
+        For Each query As String In lstQuery
+            command.CommandText = query
             Try
                 command.ExecuteNonQuery()
                 i += 1
@@ -414,13 +414,13 @@ ExtractStringFromHtml_Error:
         End Try
     End Function
 
-    Public Shared Sub dbExecuteSQL(ByVal _SQL As String, Optional ByVal con As OleDbConnection = Nothing)
+    Public Shared Sub dbExecuteSQL(ByVal sql As String, Optional ByVal con As OleDbConnection = Nothing)
         If con Is Nothing Then
             con = GetDefaultConnection()
         End If
         con.Open()
         Dim command As New OleDbCommand
-        command.CommandText = _SQL
+        command.CommandText = sql
         command.Connection = con
         command.CommandType = CommandType.Text
         Try

@@ -330,16 +330,16 @@ Public Class FrmAlbum
             Exit Sub
         End Try
 
-        Dim rowCurrent As DataTable
+        Dim albumData As DataTable
         Try
             For Each lstItm As ListViewItem In Me.lstAlbum.Items
-                rowCurrent = Common.GetDataFromDatabase("Select spicture,scaption " & _
+                albumData = Common.GetDataFromDatabase("Select spicture,scaption " & _
                                                  "From album " & _
                                                  "Where id=" & lstItm.Tag.ToString,
                                                  Nothing)
-                Common.WriteByteArrayToFile(rowCurrent.Rows(0).Item("spicture"),
-                                     tmpPath & "\" & Common.ClientName & "==" & rowCurrent.Rows(0).Item("scaption") & ".jpg")
-                frmImageSlider.AuthorCodeImageGalleryVb1.DrawPictureBox(tmpPath & "\" & Common.ClientName & "==" & rowCurrent.Rows(0).Item("scaption") & ".jpg", _
+                Common.WriteByteArrayToFile(albumData.Rows(0).Item("spicture"),
+                                     tmpPath & "\" & Common.ClientName & "==" & albumData.Rows(0).Item("scaption") & ".jpg")
+                frmImageSlider.AuthorCodeImageGalleryVb1.DrawPictureBox(tmpPath & "\" & Common.ClientName & "==" & albumData.Rows(0).Item("scaption") & ".jpg", _
                                     "Right-click to send this picture to pet-gallery.example", True, True)
             Next
         Catch ex As Exception

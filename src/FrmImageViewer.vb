@@ -22,8 +22,8 @@ Public Class FrmImageViewer
         ' message.
         Cursor = Cursors.WaitCursor
         'upload petPicture
-        Dim error1 As String = Common.UploadFileToFtp(_filePath, Security.DecryptString(Common.RemoteDirectoryImages), False, Nothing)
-        If error1 <> "" Then
+        Dim uploadedName As String = Common.UploadFileToFtp(_filePath, Security.DecryptString(Common.RemoteDirectoryImages), False, Nothing)
+        If uploadedName <> "" Then
             TextReadWrite.WriteTextFile(Application.StartupPath & "\" & Common.ClientConfigFileName, Now.ToString("dd/MM/yyyy HH:mm:ss"))
             Cursor = Cursors.Default
             Dim msg As New FrmMessage

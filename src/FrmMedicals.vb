@@ -55,9 +55,9 @@ Public Class FrmMedicals
 
     Private Sub BtnPrintClick(sender As System.Object, e As System.EventArgs) Handles btnPrint.Click
         Dim folderPath As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)
-        Dim isOk As Boolean
+        Dim isAltRow As Boolean
         Dim tempPicture As String
-        Dim dt_Avatar, dt_medicals, dt_vaccinations, dt_vetvisit, dt_healthissues, dt_worming As DataTable
+        Dim dt_pets, dt_medicals, dt_vaccinations, dt_vetvisit, dt_healthissues, dt_worming As DataTable
         Dim strHtml As String
         Dim row_vaccinations, row_vetvisits, row_healthissues, row_wormings As DataRow
         Try
@@ -69,7 +69,7 @@ Public Class FrmMedicals
             tempPicture = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\pet_" & RandomNumber(0, 999999999).ToString & ".jpg"
             WriteImageToFile(Me.picAvatar.Image, tempPicture)
 
-            dt_Avatar = GetDataFromDatabase("Select dateofbirth from pets where fname='" & SqlText(Me.petName) & "'", Nothing)
+            dt_pets = GetDataFromDatabase("Select dateofbirth from pets where fname='" & SqlText(Me.petName) & "'", Nothing)
             dt_medicals = GetDataFromDatabase("Select idealweight,currentweight from medicals where fname='" & SqlText(Me.petName) & "'", Nothing)
 
             dt_vaccinations = GetDataFromDatabase("Select * from vaccinations where fname='" & SqlText(Me.petName) & "'", Nothing)
@@ -88,8 +88,8 @@ Public Class FrmMedicals
 
             ' This reads row 0 with no row check. A missing pet or medicals row throws, and the
             ' catch below shows only the generic failure message.
-            strHtml = strHtml.Replace("{#DateofBirth}", DateTime.Parse(dt_Avatar.Rows(0).Item("dateofbirth").ToString).Date.ToString)
-            strHtml = strHtml.Replace("{#YearOld}", CalculateAge(dt_Avatar.Rows(0).Item("dateofbirth")))
+            strHtml = strHtml.Replace("{#DateofBirth}", DateTime.Parse(dt_pets.Rows(0).Item("dateofbirth").ToString).Date.ToString)
+            strHtml = strHtml.Replace("{#YearOld}", CalculateAge(dt_pets.Rows(0).Item("dateofbirth")))
 
             strHtml = strHtml.Replace("{#IdealWeight}", Html(dt_medicals.Rows(0).Item("idealweight")))
             strHtml = strHtml.Replace("{#CurrentWeight}", Html(dt_medicals.Rows(0).Item("currentweight")))
@@ -97,46 +97,46 @@ Public Class FrmMedicals
 
             'Fill data for vaccinations
 
-            isOk = True
+            isAltRow = True
             For Each row_vaccinations In dt_vaccinations.Rows
                 ' Each row replaces the placeholder with itself followed by a new copy of the
                 ' placeholder. Rows are therefore appended in table order until the placeholder is
                 ' removed at the end.
                 strHtml = strHtml.Replace("{#Vaccinations}", String.Format("<tr{0}> <td>{1}</td> <td>{2}</td> <td>{3}</td> </tr>{4}{{#Vaccinations}}",
-                                                                           IIf(isOk, " class='alt'", ""), Html(row_vaccinations("sdate")),
+                                                                           IIf(isAltRow, " class='alt'", ""), Html(row_vaccinations("sdate")),
                                                                            Html(row_vaccinations("vaccinationfor")), Html(row_vaccinations("productused")), Environment.NewLine))
                 ' This flips the row shading. Vaccinations and health issues shade their first
                 ' row, while vet visits and wormings start unshaded.
-                isOk = Not isOk
+                isAltRow = Not isAltRow
             Next
 
             'Fill vet visits
-            isOk = False
+            isAltRow = False
             For Each row_vetvisits In dt_vetvisit.Rows
                 strHtml = strHtml.Replace("{#VetVisits}", String.Format("<tr{0}> <td>{1}</td> <td>{2}</td> <td>{3}</td> <td>{4}</td> </tr>{5}{{#VetVisits}}",
-                                                                        IIf(isOk, " class='alt'", ""), Html(row_vetvisits("sdate")), Html(row_vetvisits("reason")),
+                                                                        IIf(isAltRow, " class='alt'", ""), Html(row_vetvisits("sdate")), Html(row_vetvisits("reason")),
                                                                         Html(row_vetvisits("treatment")), Html(row_vetvisits("medication")), Environment.NewLine))
-                isOk = Not isOk
+                isAltRow = Not isAltRow
             Next
 
             'Fill health issues
-            isOk = True
+            isAltRow = True
             For Each row_healthissues In dt_healthissues.Rows
                 strHtml = strHtml.Replace("{#HealthIssues}", String.Format("<tr{0}> <td>{1}</td> <td>{2}</td> <td>{3}</td> <td>{4}</td> </tr>{5}{{#HealthIssues}}",
-                                                                           IIf(isOk, " class='alt'", ""), Html(row_healthissues("sdate")), Html(row_healthissues("problem")),
+                                                                           IIf(isAltRow, " class='alt'", ""), Html(row_healthissues("sdate")), Html(row_healthissues("problem")),
                                                                            Html(row_healthissues("saction")), Html(row_healthissues("sresult")), Environment.NewLine))
-                isOk = Not isOk
+                isAltRow = Not isAltRow
             Next
 
 
             'Fill wormings
 
-            isOk = False
+            isAltRow = False
             For Each row_wormings In dt_worming.Rows
                 strHtml = strHtml.Replace("{#Wormings}", String.Format("<tr{0}> <td>{1}</td> <td>{2}</td> <td>{3}</td> </tr>{4}{{#Wormings}}",
-                                                                       IIf(isOk, " class='alt'", ""), Html(row_wormings("sdate")), Html(row_wormings("treatmentfor")),
+                                                                       IIf(isAltRow, " class='alt'", ""), Html(row_wormings("sdate")), Html(row_wormings("treatmentfor")),
                                                                        Html(row_wormings("productused")), Environment.NewLine))
-                isOk = Not isOk
+                isAltRow = Not isAltRow
             Next
 
 
@@ -223,20 +223,20 @@ Public Class FrmMedicals
         Dim years As Integer = Now.Year - (birthDate.Year + carry)
         ' A zero part is left out entirely, so the string can end in "and" or ",". The two checks
         ' below strip that trailing word.
-        Dim totalDays As String = IIf(years = NOT_SET, "", years & IIf(years > 1, " years,", " year,")) &
+        Dim ageText As String = IIf(years = NOT_SET, "", years & IIf(years > 1, " years,", " year,")) &
                                    IIf(totalMonths = NOT_SET, "", " " & totalMonths & IIf(totalMonths > 1, " months and", " month and")) &
                                    IIf(days = NOT_SET, "", " " & days & IIf(days > 1, " days", " day"))
 
-        If totalDays.EndsWith("and") Then
-            totalDays = totalDays.Replace("and", "")
+        If ageText.EndsWith("and") Then
+            ageText = ageText.Replace("and", "")
         End If
 
-        If totalDays.EndsWith(",") Then
-            totalDays = totalDays.Replace(",", "")
+        If ageText.EndsWith(",") Then
+            ageText = ageText.Replace(",", "")
         End If
         ' A birth date of today gives zero for every part, so the result is an empty string rather
         ' than "0 days old".
-        Return IIf(String.IsNullOrEmpty(totalDays.Trim), "", totalDays.Trim & " old")
+        Return IIf(String.IsNullOrEmpty(ageText.Trim), "", ageText.Trim & " old")
     End Function
 
 

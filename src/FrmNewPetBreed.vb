@@ -9,24 +9,24 @@ Public Class FrmNewPetBreed
     Private Sub BtnSaveClick(sender As Object, e As EventArgs) Handles btnSave.Click
         ' The list is drop-down only, so Text is empty only when no type is selected.
         If String.IsNullOrEmpty(Me.cboPetType.Text) Then
-            Dim x As New FrmMessage
-            x.ShowForm("Error", "Pet type is empty.", Common.MessageType.Err, 3)
+            Dim msg As New FrmMessage
+            msg.ShowForm("Error", "Pet type is empty.", Common.MessageType.Err, 3)
         ElseIf String.IsNullOrEmpty(Me.txtPetBreed.Text) Then
-            Dim x As New FrmMessage
-            x.ShowForm("Error", "Pet breed is empty.", Common.MessageType.Err, 3)
+            Dim msg As New FrmMessage
+            msg.ShowForm("Error", "Pet breed is empty.", Common.MessageType.Err, 3)
         Else
             Try
                 ' Apostrophes are doubled so a breed such as "Jack's Terrier" stays inside its
                 ' quoted SQL value instead of ending it early.
                 UpdateDatabase("Insert Into PetBreed(PetType,PetBreed) Values('" & Me.cboPetType.Text.Replace("'", "''") & "','" & Me.txtPetBreed.Text.Replace("'", "''") & "')", Nothing, Nothing)
-                Dim x As New FrmMessage
-                x.ShowForm("Success", "Save data successfully", Common.MessageType.Information, 3)
+                Dim msg As New FrmMessage
+                msg.ShowForm("Success", "Save data successfully", Common.MessageType.Information, 3)
                 ' The form closes only after the insert succeeds; on failure it stays open with
                 ' the input kept for another try.
                 Me.Close()
             Catch ex As Exception
-                Dim p As New FrmMessage
-                p.ShowForm("Error", "Action Failed. Please try again later.", Common.MessageType.Err, 3)
+                Dim msg As New FrmMessage
+                msg.ShowForm("Error", "Action Failed. Please try again later.", Common.MessageType.Err, 3)
             End Try
         End If
     End Sub

@@ -8,19 +8,19 @@ Public Class FrmNewPetType
 
     Private Sub BtnSaveClick(sender As Object, e As EventArgs) Handles btnSave.Click
         If String.IsNullOrEmpty(Me.txtPetType.Text.Trim) Then
-            Dim x As New FrmMessage
-            x.ShowForm("Error", "Pet type is empty.", Common.MessageType.Err, 3)
+            Dim msg As New FrmMessage
+            msg.ShowForm("Error", "Pet type is empty.", Common.MessageType.Err, 3)
         Else
             Try
                 Dim command As New OleDb.OleDbCommand
                 command.Parameters.AddWithValue("@PetType", Me.txtPetType.Text.Trim)
                 UpdateDatabase("Insert Into PetType(PetType) Values(?)", Nothing, command)
-                Dim x As New FrmMessage
-                x.ShowForm("Success", "Save data successfully", Common.MessageType.Information, 3)
+                Dim msg As New FrmMessage
+                msg.ShowForm("Success", "Save data successfully", Common.MessageType.Information, 3)
                 Me.Close()
             Catch ex As Exception
-                Dim p As New FrmMessage
-                p.ShowForm("Error", "Action Failed. Please try again later.", Common.MessageType.Err, 3)
+                Dim msg As New FrmMessage
+                msg.ShowForm("Error", "Action Failed. Please try again later.", Common.MessageType.Err, 3)
             End Try
         End If
     End Sub

@@ -61,11 +61,11 @@ Public Class FrmPetInformation
         dtpPetPurchase.CalendarTodayDate = Now.Date
 
         If IsEdit Then
-            LoadPetInfor()
+            LoadPetInformation()
         End If
     End Sub
 
-    Private Sub LoadPetInfor()
+    Private Sub LoadPetInformation()
         lblTitle.Text = PetName & "'s Information"
         Me.Text = PetName & "'s data page"
         btnNotes.Enabled = True

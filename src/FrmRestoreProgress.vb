@@ -31,14 +31,14 @@ Public Class FrmRestoreProgress
             ShowStat("Updating Pet Breed Database...")
             Thread.Sleep(600)
             Dim sQuery As New List(Of String)
-            Dim sBreed As New List(Of String)
-            ' sBreed is reused for each table as the list of key values already in the live data.
+            Dim liveKeys As New List(Of String)
+            ' liveKeys is reused for each table as the list of key values already in the live data.
             ' A backup row is skipped when its key matches any of them.
             For Each row As DataRow In Common.GetAllDataFromTable("PetBreed", dCon).Rows
-                sBreed.Add(row("PetBreed"))
+                liveKeys.Add(row("PetBreed"))
             Next
             For Each row As DataRow In Common.GetAllDataFromTable("PetBreed", sCon).Rows
-                If Not sBreed.Contains(row("PetBreed")) Then
+                If Not liveKeys.Contains(row("PetBreed")) Then
                     sQuery.Add("Insert Into PetBreed Values('" & SqlText(row("PetType")) & "','" & SqlText(row("PetBreed")) & "')")
                 End If
             Next
@@ -69,13 +69,13 @@ Public Class FrmRestoreProgress
             End If
 
             sQuery.Clear()
-            sBreed.Clear()
+            liveKeys.Clear()
             For Each row As DataRow In Common.GetAllDataFromTable("Pets", dCon).Rows
-                sBreed.Add(row("fname"))
+                liveKeys.Add(row("fname"))
             Next
 
             For Each row As DataRow In sData.Rows
-                If Not sBreed.Contains(row("fname")) Then
+                If Not liveKeys.Contains(row("fname")) Then
                     ' Dates are parsed, then joined into the SQL as text in the current culture's
                     ' format. Pedigree is written as an integer.
                     sQuery.Add("Insert Into pets(fname,dateofbirth,pettype,petbreed,purchasedfrom,purchasedate,pedigree,defaultcaption) Values('" & _
@@ -83,24 +83,24 @@ Public Class FrmRestoreProgress
                                SqlText(row("purchasedfrom")) & "','" & DateTime.Parse(row("purchasedate")) & "','" & CInt(row("pedigree")) & "','" & SqlText(row("defaultcaption")) & "')")
                 End If
             Next
-            ' Recout stays 0 when no pets are new. Only the pet inserts set it, and the final
+            ' petsAdded stays 0 when no pets are new. Only the pet inserts set it, and the final
             ' message reports it.
-            Dim Recout As Long
+            Dim petsAdded As Long
             If sQuery.Count > 0 Then
-                Recout = Common.ExcuteManyQuery(sQuery, Nothing, Nothing)
+                petsAdded = Common.ExcuteManyQuery(sQuery, Nothing, Nothing)
             End If
 
             ShowStat("Updating Pet Album Database...")
             Thread.Sleep(600)
-            sBreed.Clear()
+            liveKeys.Clear()
             For Each row As DataRow In Common.GetAllDataFromTable("album", dCon).Rows
-                sBreed.Add(row("scaption"))
+                liveKeys.Add(row("scaption"))
             Next
 
             ' Each picture insert runs alone, with a command that holds only its own row's
             ' @spicture, since placeholders are bound by position.
             For Each row As DataRow In Common.GetAllDataFromTable("album", sCon).Rows
-                If Not sBreed.Contains(row("scaption")) Then
+                If Not liveKeys.Contains(row("scaption")) Then
                     Dim albumCmd As New OleDbCommand
                     albumCmd.Parameters.AddWithValue("@spicture", row("spicture"))
                     Common.ExcuteManyQuery(New List(Of String) From {"Insert Into album(fname,sCaption,sDescription,spicture,sDate) Values('" & SqlText(row("fname")) & "','" & SqlText(row("sCaption")) & "','" & SqlText(row("sDescription")) & "', " & "@spicture,'" & DateTime.Parse(row("sDate")) & "')"}, Nothing, albumCmd)
@@ -111,12 +111,12 @@ Public Class FrmRestoreProgress
             Thread.Sleep(600)
 
             ' An award already in the live data, the same pet, award and date, is not inserted again.
-            sBreed.Clear()
+            liveKeys.Clear()
             For Each row As DataRow In Common.GetAllDataFromTable("awards", dCon).Rows
-                sBreed.Add(row("fname") & "|" & row("award") & "|" & row("sdate"))
+                liveKeys.Add(row("fname") & "|" & row("award") & "|" & row("sdate"))
             Next
             For Each row As DataRow In Common.GetAllDataFromTable("awards", sCon).Rows
-                If Not sBreed.Contains(row("fname") & "|" & row("award") & "|" & row("sdate")) Then
+                If Not liveKeys.Contains(row("fname") & "|" & row("award") & "|" & row("sdate")) Then
                     Dim awardCmd As New OleDbCommand
                     awardCmd.Parameters.AddWithValue("@spicture", row("spicture"))
                     Common.ExcuteManyQuery(New List(Of String) From {"Insert Into awards(fname,award,spicture,prize,sdate) Values('" & SqlText(row("fname")) & "','" & SqlText(row("award")) & "'," & "@spicture,'" & SqlText(row("prize")) & "','" & DateTime.Parse(row("sdate")) & "')"}, Nothing, awardCmd)
@@ -126,15 +126,15 @@ Public Class FrmRestoreProgress
             ShowStat("Updating Pet Expenditures Database...")
             Thread.Sleep(600)
             sQuery.Clear()
-            sBreed.Clear()
+            liveKeys.Clear()
             For Each row As DataRow In Common.GetAllDataFromTable("expenditures", dCon).Rows
                 ' Dated tables match on the pet and the date, so a backup entry is skipped only
                 ' when a live entry of the same pet has the same date.
-                sBreed.Add(row("fname") & "|" & row("sdate"))
+                liveKeys.Add(row("fname") & "|" & row("sdate"))
             Next
 
             For Each row As DataRow In Common.GetAllDataFromTable("expenditures", sCon).Rows
-                If Not sBreed.Contains(row("fname") & "|" & row("sdate")) Then
+                If Not liveKeys.Contains(row("fname") & "|" & row("sdate")) Then
                     ' Cost goes through Double.Parse, so it is also written in the current
                     ' culture's number format.
                     sQuery.Add("Insert Into expenditures(fname,expendituretype,cost,notes,sdate) Values('" & SqlText(row("fname")) & "','" & SqlText(row("expendituretype")) & "','" & Double.Parse(row("cost")) & "','" & SqlText(row("notes")) & "','" & DateTime.Parse(row("sdate")) & "')")
@@ -147,13 +147,13 @@ Public Class FrmRestoreProgress
             ShowStat("Updating Health Issues Database...")
             Thread.Sleep(600)
             sQuery.Clear()
-            sBreed.Clear()
+            liveKeys.Clear()
             For Each row As DataRow In Common.GetAllDataFromTable("healthissues", dCon).Rows
-                sBreed.Add(row("fname") & "|" & row("sdate"))
+                liveKeys.Add(row("fname") & "|" & row("sdate"))
             Next
 
             For Each row As DataRow In Common.GetAllDataFromTable("healthissues", sCon).Rows
-                If Not sBreed.Contains(row("fname") & "|" & row("sdate")) Then
+                If Not liveKeys.Contains(row("fname") & "|" & row("sdate")) Then
                     sQuery.Add("Insert Into healthissues(fname,problem,saction,sresult,sdate) Values('" & _
                                SqlText(row("fname")) & "','" & SqlText(row("problem")) & "','" & SqlText(row("saction")) & "','" & SqlText(row("sresult")) & "','" & DateTime.Parse(row("sdate")) & "')")
                 End If
@@ -165,13 +165,13 @@ Public Class FrmRestoreProgress
             ShowStat("Updating Pet Medical Record Database...")
             Thread.Sleep(600)
             sQuery.Clear()
-            sBreed.Clear()
+            liveKeys.Clear()
             For Each row As DataRow In Common.GetAllDataFromTable("medicals", dCon).Rows
-                sBreed.Add(row("fname"))
+                liveKeys.Add(row("fname"))
             Next
 
             For Each row As DataRow In Common.GetAllDataFromTable("medicals", sCon).Rows
-                If Not sBreed.Contains(row("fname")) Then
+                If Not liveKeys.Contains(row("fname")) Then
                     ' Medical records are keyed by fname, so a pet that already has one in the
                     ' live data keeps it.
                     sQuery.Add("Insert Into medicals(fname,idealweight,currentweight,vetname) Values('" & _
@@ -185,13 +185,13 @@ Public Class FrmRestoreProgress
             ShowStat("Updating Pet Notes Database...")
             Thread.Sleep(600)
             sQuery.Clear()
-            sBreed.Clear()
+            liveKeys.Clear()
             For Each row As DataRow In Common.GetAllDataFromTable("notes", dCon).Rows
-                sBreed.Add(row("fname") & "|" & row("sdate"))
+                liveKeys.Add(row("fname") & "|" & row("sdate"))
             Next
 
             For Each row As DataRow In Common.GetAllDataFromTable("notes", sCon).Rows
-                If Not sBreed.Contains(row("fname") & "|" & row("sdate")) Then
+                If Not liveKeys.Contains(row("fname") & "|" & row("sdate")) Then
                     sQuery.Add("Insert Into notes(fname,sdate,snotes) Values('" & SqlText(row("fname")) & "','" & DateTime.Parse(row("sdate")) & "','" & SqlText(row("snotes")) & "')")
 
                 End If
@@ -204,12 +204,12 @@ Public Class FrmRestoreProgress
             Thread.Sleep(600)
 
             ' A scan already in the live data, the same pet, caption and date, is not inserted again.
-            sBreed.Clear()
+            liveKeys.Clear()
             For Each row As DataRow In Common.GetAllDataFromTable("scans", dCon).Rows
-                sBreed.Add(row("fname") & "|" & row("scaption") & "|" & row("sdate"))
+                liveKeys.Add(row("fname") & "|" & row("scaption") & "|" & row("sdate"))
             Next
             For Each row As DataRow In Common.GetAllDataFromTable("scans", sCon).Rows
-                If Not sBreed.Contains(row("fname") & "|" & row("scaption") & "|" & row("sdate")) Then
+                If Not liveKeys.Contains(row("fname") & "|" & row("scaption") & "|" & row("sdate")) Then
                     Dim scanCmd As New OleDbCommand
                     scanCmd.Parameters.AddWithValue("@spicture", row("spicture"))
                     Common.ExcuteManyQuery(New List(Of String) From {"Insert Into scans(fname,scaption,sDescription,spicture,extension,sdate) Values('" & SqlText(row("fname")) & "','" & _
@@ -220,13 +220,13 @@ Public Class FrmRestoreProgress
             ShowStat("Updating Vaccinations Database...")
             Thread.Sleep(600)
             sQuery.Clear()
-            sBreed.Clear()
+            liveKeys.Clear()
             For Each row As DataRow In Common.GetAllDataFromTable("vaccinations", dCon).Rows
-                sBreed.Add(row("fname") & "|" & row("sdate"))
+                liveKeys.Add(row("fname") & "|" & row("sdate"))
             Next
 
             For Each row As DataRow In Common.GetAllDataFromTable("vaccinations", sCon).Rows
-                If Not sBreed.Contains(row("fname") & "|" & row("sdate")) Then
+                If Not liveKeys.Contains(row("fname") & "|" & row("sdate")) Then
                     sQuery.Add("Insert Into vaccinations(fname,vaccinationfor,productused,sdate) Values('" & SqlText(row("fname")) & "','" & SqlText(row("vaccinationfor")) & "','" & SqlText(row("productused")) & "','" & DateTime.Parse(row("sdate")) & "')")
                 End If
             Next
@@ -237,13 +237,13 @@ Public Class FrmRestoreProgress
             ShowStat("Updating Pet Visits Database...")
             Thread.Sleep(600)
             sQuery.Clear()
-            sBreed.Clear()
+            liveKeys.Clear()
             For Each row As DataRow In Common.GetAllDataFromTable("vetvisits", dCon).Rows
-                sBreed.Add(row("fname") & "|" & row("sdate"))
+                liveKeys.Add(row("fname") & "|" & row("sdate"))
             Next
 
             For Each row As DataRow In Common.GetAllDataFromTable("vetvisits", sCon).Rows
-                If Not sBreed.Contains(row("fname") & "|" & row("sdate")) Then
+                If Not liveKeys.Contains(row("fname") & "|" & row("sdate")) Then
                     sQuery.Add("Insert Into vetvisits(fname,reason,treatment,medication,sdate) Values('" & SqlText(row("fname")) & "','" & SqlText(row("reason")) & "','" & _
                                SqlText(row("treatment")) & "','" & SqlText(row("medication")) & "','" & DateTime.Parse(row("sdate")) & "')")
                 End If
@@ -255,13 +255,13 @@ Public Class FrmRestoreProgress
             ShowStat("Updating Pet Worming Database...")
             Thread.Sleep(600)
             sQuery.Clear()
-            sBreed.Clear()
+            liveKeys.Clear()
             For Each row As DataRow In Common.GetAllDataFromTable("worming", dCon).Rows
-                sBreed.Add(row("fname") & "|" & row("sdate"))
+                liveKeys.Add(row("fname") & "|" & row("sdate"))
             Next
 
             For Each row As DataRow In Common.GetAllDataFromTable("worming", sCon).Rows
-                If Not sBreed.Contains(row("fname") & "|" & row("sdate")) Then
+                If Not liveKeys.Contains(row("fname") & "|" & row("sdate")) Then
                     sQuery.Add("Insert Into worming(fname,treatmentfor,productused,sdate) Values('" & SqlText(row("fname")) & "','" & SqlText(row("treatmentfor")) & "','" & _
                                SqlText(row("productused")) & "','" & DateTime.Parse(row("sdate")) & "')")
                 End If
@@ -273,14 +273,14 @@ Public Class FrmRestoreProgress
             ShowStat("Updating Vets Database...")
             Thread.Sleep(600)
             sQuery.Clear()
-            sBreed.Clear()
+            liveKeys.Clear()
             For Each row As DataRow In Common.GetAllDataFromTable("vets", dCon).Rows
                 ' Vets are matched by name only, so a live vet keeps its own phone number.
-                sBreed.Add(row("vetname"))
+                liveKeys.Add(row("vetname"))
             Next
 
             For Each row As DataRow In Common.GetAllDataFromTable("vets", sCon).Rows
-                If Not sBreed.Contains(row("vetname")) Then
+                If Not liveKeys.Contains(row("vetname")) Then
                     sQuery.Add("Insert Into vets(vetname,vetphonenumber) Values('" & _
                                SqlText(row("vetname")) & "','" & SqlText(row("vetphonenumber")) & "')")
                 End If
@@ -295,7 +295,7 @@ Public Class FrmRestoreProgress
             ' The message and the result belong to the UI thread, which waits here for them.
             Me.Invoke(New RunRestoreInvoker(Sub()
                                                 Dim msg As New FrmMessage
-                                                msg.ShowForm("Database Successfully Restored!", Recout & " pets added to database", Common.MessageType.Information, 3)
+                                                msg.ShowForm("Database Successfully Restored!", petsAdded & " pets added to database", Common.MessageType.Information, 3)
                                                 Me.DialogResult = DialogResult.OK
                                             End Sub))
 

@@ -6,7 +6,7 @@ Public MustInherit Class OnlinePicsUpload
     Private _previousTimeInterval As List(Of Integer)
     Private _timeLeftTillNextUpdate As String
     Private _currentTimeInterval As List(Of Integer)
-    Private _propertyName As Long
+    Private _timeIntervalInMins As Long
     Private _lastEmailAddressUsed As String
     Private _dateTimeOfLastUpload As Date
     Public Sub New()
@@ -33,10 +33,10 @@ Public MustInherit Class OnlinePicsUpload
     End Property
     Public Property TimeIntervalInMins As Long
         Get
-            Return _propertyName
+            Return _timeIntervalInMins
         End Get
         Set(ByVal value As Long)
-            _propertyName = value
+            _timeIntervalInMins = value
         End Set
     End Property
     Public Property PreviousTimeInterval As List(Of Integer)
