@@ -348,10 +348,9 @@ ExtractStringFromHtml_Error:
             Catch ex As Exception
             End Try
         Next
-        Dim result As Long = i
         command.Dispose()
         con.Close()
-        Return result
+        Return i
     End Function
 
 
@@ -506,7 +505,7 @@ Public Class IniFile
     End Sub
     Overloads Shared Function IniReadValue(ByVal Section As String, ByVal Key As String, ByVal IniFile As String) As String
         Dim sb As New System.Text.StringBuilder(255)
-        Dim i As Integer = GetPrivateProfileString(Section, Key, "", sb, 255, IniFile)
+        GetPrivateProfileString(Section, Key, "", sb, 255, IniFile)
         Return sb.ToString.Trim()
     End Function
 End Class

@@ -156,12 +156,6 @@ Public Class FrmAlbum
             Return
         End If
 
-        Dim pic As New PictureBox
-        pic.SizeMode = PictureBoxSizeMode.AutoSize
-        With pic
-            .Image = Me.picAlbum.Image
-        End With
-
         If viewStatus = Common.ViewStatus.Add Then
             Try
                 Dim addCmd As New OleDbCommand
@@ -170,7 +164,7 @@ Public Class FrmAlbum
                 addCmd.Parameters.AddWithValue("@fname", If(petName, String.Empty))
                 addCmd.Parameters.AddWithValue("@scaption", Me.txtCaption.Text.Trim)
                 addCmd.Parameters.AddWithValue("@sDescription", txtNoteText.Text)
-                addCmd.Parameters.AddWithValue("@spicture", Common.GetByteFromImage(pic.Image))
+                addCmd.Parameters.AddWithValue("@spicture", Common.GetByteFromImage(Me.picAlbum.Image))
                 ' The date is spliced in as text in the current culture's format, not bound as a
                 ' parameter.
                 Dim s As String = "Insert Into album(fname,scaption,sDescription,spicture,sdate) Values(" _
@@ -213,7 +207,7 @@ Public Class FrmAlbum
                 ' SET list.
                 addCmd.Parameters.AddWithValue("@scaption", Me.txtCaption.Text.Trim)
                 addCmd.Parameters.AddWithValue("@sDescription", txtNoteText.Text)
-                addCmd.Parameters.AddWithValue("@spicture", Common.GetByteFromImage(pic.Image))
+                addCmd.Parameters.AddWithValue("@spicture", Common.GetByteFromImage(Me.picAlbum.Image))
 
                 Dim s As String = "Update album SET scaption=@scaption,sDescription=@sDescription,spicture=@spicture,sdate='" _
                     + CType(DateTime.Parse(dtpDate.Value), String) + "' Where id=" + selectedId.ToString

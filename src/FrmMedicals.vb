@@ -17,7 +17,7 @@ Public Class FrmMedicals
         ' here so that simply opening the form does not count as an edit.
         isChange = False
 
-        Me.Text = GetEditedText(Me.Text).ToString
+        Me.Text = GetEditedText(Me.Text)
         Me.Icon = BrandIcon
     End Sub
 

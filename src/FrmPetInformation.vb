@@ -53,7 +53,7 @@ Public Class FrmPetInformation
         cboAvatar.SelectedIndex = 0
         ' 'Others' is left out of the sorted query and appended after the blank item, so it always
         ' sits last and appears once.
-        Common.FillCombobox(CType(cboPetType, ComboBox), "Select PetType.PetType From PetType where PetType.PetType<>'Others' order by PetType.PetType asc", True)
+        Common.FillCombobox(cboPetType, "Select PetType.PetType From PetType where PetType.PetType<>'Others' order by PetType.PetType asc", True)
         cboPetType.Items.Add("")
         cboPetType.Items.Add("Others")
 
@@ -218,7 +218,7 @@ Public Class FrmPetInformation
         If String.IsNullOrEmpty(cboPetType.Text) Then Exit Sub
 
         'fill cboPetBreed
-        Common.FillCombobox(CType(cboPetBreed, ComboBox), "Select PetBreed From PetBreed where PetType='" & SqlQuote(cboPetType.Text) & "' order by PetBreed asc", True)
+        Common.FillCombobox(cboPetBreed, "Select PetBreed From PetBreed where PetType='" & SqlQuote(cboPetType.Text) & "' order by PetBreed asc", True)
         ' Blank and "Others" are appended after the sorted breeds, as for types.
         cboPetBreed.Items.Add("")
         cboPetBreed.Items.Add("Others")
@@ -249,8 +249,8 @@ Public Class FrmPetInformation
     Private Sub txtPetName_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtPetName.KeyPress
         If (Char.IsLetter(e.KeyChar) = False) And
             (e.KeyChar <> ChrW(127)) And
-            (e.KeyChar <> CChar(ChrW(Keys.Back))) And
-            (e.KeyChar <> CChar(" "c)) Then
+            (e.KeyChar <> ControlChars.Back) And
+            (e.KeyChar <> " "c) Then
             e.Handled = True
         End If
     End Sub
@@ -261,8 +261,8 @@ Public Class FrmPetInformation
     Private Sub txtPetPurchaseFrom_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtPetPurchaseFrom.KeyPress
         If (Char.IsLetter(e.KeyChar) = False) And
             (e.KeyChar <> ChrW(127)) And
-            (e.KeyChar <> CChar(ChrW(Keys.Back))) And
-            (e.KeyChar <> CChar(" "c)) And
+            (e.KeyChar <> ControlChars.Back) And
+            (e.KeyChar <> " "c) And
             (Char.IsDigit(e.KeyChar) = False) Then
             e.Handled = True
         End If

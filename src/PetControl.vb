@@ -1,7 +1,4 @@
 Public Class PetControl
-    Private _caption As String
-    Private _theme As ComponentFactory.Krypton.Toolkit.PaletteMode
-    Private _image As Image
     Private _petName As String
     Public Sub New()
         InitializeComponent()
@@ -29,8 +26,7 @@ Public Class PetControl
         Get
             ' Read back from the header so the value matches what is shown, even if petHeader.Text
             ' is changed directly.
-            _caption = petHeader.Text
-            Return _caption
+            Return petHeader.Text
         End Get
         Set(ByVal value As String)
             petHeader.Text = value
@@ -43,9 +39,7 @@ Public Class PetControl
     System.ComponentModel.Category("Data")> _
     Public Property Theme As ComponentFactory.Krypton.Toolkit.PaletteMode
         Get
-
-            _theme = petHeader.PaletteMode
-            Return _theme
+            Return petHeader.PaletteMode
         End Get
         Set(value As ComponentFactory.Krypton.Toolkit.PaletteMode)
             petHeader.PaletteMode = value
@@ -54,8 +48,7 @@ Public Class PetControl
     Public Shadows Property Image As Image
         Get
             ' Read straight from petPic, so an image set on it directly is returned too.
-            _image = petPic.Image
-            Return _image
+            Return petPic.Image
         End Get
         Set(value As Image)
             petPic.Image = value
