@@ -158,9 +158,8 @@ Public Class FrmExpenditure
     End Sub
 
     Private Sub txtCost_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtCost.KeyPress
-        ' Only digits, the separators and backspace (ChrW(8)) are let through; any other key is
-        ' swallowed.
-        If Not Char.IsDigit(e.KeyChar) And Not e.KeyChar = "." And Not e.KeyChar = "," And Not e.KeyChar = "."c And Not e.KeyChar = ChrW(8) Then
+        ' Only digits, the separators and backspace are let through; any other key is swallowed.
+        If Not Char.IsDigit(e.KeyChar) And Not e.KeyChar = "." And Not e.KeyChar = "," And Not e.KeyChar = ControlChars.Back Then
             e.Handled = True
         End If
     End Sub

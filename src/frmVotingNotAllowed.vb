@@ -36,7 +36,7 @@ Public Class frmVotingNotAllowed
 
     Private Sub cmdTelroNex_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTelroNex.Click
         Try
-            System.Diagnostics.Process.Start("http://www.telronex.com/album.php")
+            System.Diagnostics.Process.Start(TelroNexUrl)
         Catch ex As Exception
 
         End Try
